@@ -1,0 +1,268 @@
+Imports System.Windows.Forms.DataVisualization.Charting
+Imports System
+
+Partial Public Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ComboBox9 As System.Windows.Forms.ComboBox
+
+    Private Sub Button15_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button15.Click
+
+        Try
+            Dim n1, n2 As Integer
+            ' A zero mean in the fourth summary row selects three phases (series 0-2, labels 4-6);
+            ' any other value selects four (0-3, 4-7). Non-numeric text throws, and the Catch
+            ' below ends drawing silently.
+            If ListView12.Items(3).SubItems(2).Text = 0 Then
+                n1 = 2
+                n2 = 6
+            Else
+                n1 = 3
+                n2 = 7
+            End If
+
+            ' With the loop below this clears series 0 through n2, so the Points(x - 1) indexing
+            ' further down matches the rows added in this pass.
+            For row = 1 To n1 + 1
+                Chart4.Series(row - 1).Points.Clear()
+                Chart3.Series(row - 1).Points.Clear()
+            Next
+            For row = 4 To n2 + 1
+                Chart4.Series(row - 1).Points.Clear()
+                Chart3.Series(row - 1).Points.Clear()
+
+
+            Next
+
+            If ComboBox9.Text = "Temperature vs Thermal Phase" Or ComboBox9.Text = "All" Then
+                For column = 0 To n1
+                    For x = 1 To ListView10.Items.Count
+                        Chart4.Series(column).SmartLabelStyle.MinMovingDistance = 25
+                        ' Three Y values per point: the reading, reading plus and reading minus
+                        ' column 6 of ListView12. The summary row used has the reading's own
+                        ' index, so ListView12 needs at least as many rows as ListView10.
+                        Chart4.Series(column).Points.AddXY(ListView10.Items((x) - 1).SubItems(0).Text.ToString, CDbl(ListView10.Items(x - 1).SubItems((column) + 1).Text.ToString), CDbl(ListView10.Items(x - 1).SubItems((column) + 1).Text.ToString) + CDbl(ListView12.Items(x - 1).SubItems((6)).Text.ToString), CDbl(ListView10.Items(x - 1).SubItems((column) + 1).Text.ToString) - CDbl(ListView12.Items(x - 1).SubItems((6)).Text.ToString))
+                        Chart4.ChartAreas("ChartArea1").AxisY.Title = "Temperature" & "(" & Chr(176) & "C)"
+                        ' The axis limits come from the text boxes by implicit conversion; NaN on
+                        ' the X axis leaves it to automatic scaling.
+                        Chart4.ChartAreas("ChartArea1").AxisY.Maximum = TextBox18.Text
+                        Chart4.ChartAreas("ChartArea1").AxisX.Minimum = Double.NaN
+                        Chart4.ChartAreas("ChartArea1").AxisX.Maximum = Double.NaN
+                        Chart4.ChartAreas("ChartArea1").AxisY.Minimum = TextBox17.Text
+
+                    Next
+                Next
+                ' column - 3 maps series 4 onward to subitems 1, 2, 3, so each label series
+                ' repeats the values of series 0, 1, 2 as labelled points.
+                For column = 4 To n2
+                    For x = 1 To ListView10.Items.Count
+                        Chart4.Series(column).SmartLabelStyle.AllowOutsidePlotArea = LabelOutsidePlotAreaStyle.No
+                        Chart4.Series(column).SmartLabelStyle.IsMarkerOverlappingAllowed = False
+                        Chart4.Series(column).SmartLabelStyle.MovingDirection = LabelAlignmentStyles.Right
+                        Chart4.Series(column).Points.AddXY(ListView10.Items(x - 1).SubItems(0).Text.ToString, CDbl(ListView10.Items(x - 1).SubItems(column - 3).Text))
+                        ' Points(x - 1) is only the point just added because the series was
+                        ' cleared above.
+                        Chart4.Series(column).Points(x - 1).Label = FormatNumber(CDbl(ListView10.Items(x - 1).SubItems(column - 3).Text.ToString), 2) & Chr(176) & "C"
+                        Chart4.ChartAreas("ChartArea1").AxisY.Title = "Temperature" & "(" & Chr(176) & "C)"
+                        Chart4.ChartAreas("ChartArea1").AxisY.Maximum = TextBox18.Text
+                        Chart4.ChartAreas("ChartArea1").AxisX.Minimum = Double.NaN
+                        Chart4.ChartAreas("ChartArea1").AxisX.Maximum = Double.NaN
+                        Chart4.ChartAreas("ChartArea1").AxisY.Minimum = TextBox17.Text
+
+                    Next
+                Next
+            End If
+
+         If ComboBox9.Text = "Flux Magnetic vs Thermal Phase" Or ComboBox9.Text = "All" Then
+
+            For column = 0 To n1
+                    For x = 1 To ListView11.Items.Count
+                        Chart3.Series(column).SmartLabelStyle.MinMovingDistance = 25
+                        Chart3.Series(column).Points.AddXY(ListView11.Items((x) - 1).SubItems(0).Text.ToString, CDbl(ListView11.Items(x - 1).SubItems((column) + 1).Text.ToString), CDbl(ListView11.Items(x - 1).SubItems((column) + 1).Text.ToString) + CDbl(ListView12.Items(x - 1).SubItems((6)).Text.ToString), CDbl(ListView11.Items(x - 1).SubItems((column) + 1).Text.ToString) - CDbl(ListView12.Items(x - 1).SubItems((6)).Text.ToString))
+
+                        Chart3.ChartAreas("ChartArea1").AxisY.Maximum = TextBox54.Text
+                        Chart3.ChartAreas("ChartArea1").AxisX.Minimum = Double.NaN
+                        Chart3.ChartAreas("ChartArea1").AxisX.Maximum = Double.NaN
+                        Chart3.ChartAreas("ChartArea1").AxisY.Minimum = TextBox55.Text
+
+                    Next
+                Next
+                For column = 4 To n2
+                    For x = 1 To ListView11.Items.Count
+                        Chart3.Series(column).SmartLabelStyle.AllowOutsidePlotArea = LabelOutsidePlotAreaStyle.No
+                        Chart3.Series(column).SmartLabelStyle.IsMarkerOverlappingAllowed = False
+                        Chart3.Series(column).SmartLabelStyle.MovingDirection = LabelAlignmentStyles.Right
+                        Chart3.Series(column).Points.AddXY(ListView11.Items(x - 1).SubItems(0).Text.ToString, CDbl(ListView11.Items(x - 1).SubItems(column - 3).Text))
+                        Chart3.Series(column).Points(x - 1).Label = FormatNumber(CDbl(ListView11.Items(x - 1).SubItems(column - 3).Text.ToString), 2) & "mG"
+                        Chart3.ChartAreas("ChartArea1").AxisY.Maximum = TextBox54.Text
+                        Chart3.ChartAreas("ChartArea1").AxisX.Minimum = Double.NaN
+                        Chart3.ChartAreas("ChartArea1").AxisX.Maximum = Double.NaN
+                        Chart3.ChartAreas("ChartArea1").AxisY.Minimum = TextBox55.Text
+                    Next
+                Next
+         End If
+
+        Catch exception As Exception
+
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Appends the current readings as one row to each reading table, then recomputes means,
+    ''' deviations and standard errors in ListView12.
+    ''' </summary>
+    Private Sub Button11_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
+        Dim stdsxyz As Double = 0
+        Dim stdsyxz As Double = 0
+
+        Dim x As Integer
+        Try
+
+            ' The row is found by the counter value, so TextBox7 must equal the row's 1-based
+            ' position. Each ListView3 row adds its column 5 as one phase value.
+            ListView10.Items.Add(TextBox7.Text)
+            For y = 0 To ListView3.Items.Count - 1
+                ListView10.Items(CInt(TextBox7.Text) - 1).SubItems.Add(ListView3.Items(y).SubItems(5).Text)
+            Next
+        Catch ex As Exception
+        End Try
+
+        Try
+            ListView11.Items.Add(TextBox7.Text)
+            For y = 0 To ListView8.Items.Count - 1
+                ListView11.Items(CInt(TextBox7.Text) - 1).SubItems.Add(ListView8.Items(y).SubItems(5).Text)
+            Next
+            ' The counter advances only when both tables got their row, because a failure skips
+            ' this line.
+            TextBox7.Text = Val(TextBox7.Text) + 1
+        Catch ex As Exception
+        End Try
+
+
+
+        Dim stdxz As Double = 0
+        Dim stdxy As Double = 0
+
+        Dim a As Double = 0
+        Dim b As Double = 0
+
+        Dim c As Double = 0
+        Dim d As Double = 0
+
+        Try
+            ' Appends a "0" per column to every summary row so subitems 2 to 7 exist before they
+            ' are written; existing subitems keep their index.
+            For row = 1 To ListView12.Items.Count
+                For column = 1 To ListView12.Columns.Count
+                    ListView12.Items(row - 1).SubItems.Add(0)
+                Next
+            Next
+
+            a = ListView10.Items(0).SubItems(1).Text
+            b = ListView11.Items(0).SubItems(1).Text
+            c = ListView10.Items(0).SubItems(2).Text
+            d = ListView11.Items(0).SubItems(2).Text
+            stdsxyz = ListView10.Items(0).SubItems(3).Text
+            stdsyxz = ListView11.Items(0).SubItems(3).Text
+
+            For coloum = 0 To ListView10.Items.Count - 1
+
+                ' String + Double adds numerically. Each pass halves the running value with the
+                ' next reading: readings 10 and 20 give 10, then 15.
+                a = (ListView10.Items(coloum).SubItems((1)).Text + a) / 2
+                b = (ListView11.Items(coloum).SubItems((1)).Text + b) / 2
+                c = (ListView10.Items(coloum).SubItems((2)).Text + c) / 2
+                d = (ListView11.Items(coloum).SubItems((2)).Text + d) / 2
+                stdsxyz = (ListView10.Items(coloum).SubItems((3)).Text + stdsxyz) / 2
+                stdsyxz = (ListView11.Items(coloum).SubItems((3)).Text + stdsyxz) / 2
+
+
+
+            Next
+
+            ' This handler writes means only into rows 0 to 2.
+            ListView12.Items(0).SubItems((2)).Text = a
+            ListView12.Items(0).SubItems((3)).Text = b
+            ListView12.Items(1).SubItems((2)).Text = c
+            ListView12.Items(1).SubItems((3)).Text = d
+            ListView12.Items(2).SubItems((2)).Text = stdsxyz
+            ListView12.Items(2).SubItems((3)).Text = stdsyxz
+
+            ' Row i uses reading column i + 1. With three phases the fourth column is missing, the
+            ' throw is caught, and rows 0 to 2 keep their results.
+            For i = 0 To 3
+
+
+                For x = 0 To ListView10.Items.Count - 1
+                    ' Starting from zero, keeping the root of the running sum gives sqrt(Σ(v −
+                    ' mean)² / n) after the last row; 10 and 20 around 15 give sqrt((25 + 25) / 2)
+                    ' = 5.
+                    stdxy = Math.Sqrt(((Math.Pow(ListView10.Items(x).SubItems(i + 1).Text - ListView12.Items(i).SubItems(2).Text, 2)) / ListView10.Items.Count) + (Math.Pow((stdxy), 2)))
+                    stdxz = Math.Sqrt(((Math.Pow((ListView11.Items(x).SubItems(i + 1).Text - ListView12.Items(i).SubItems(3).Text), 2)) / ListView10.Items.Count) + (Math.Pow((stdxz), 2)))
+                Next
+
+                ListView12.Items(i).SubItems((4)).Text = stdxy
+                ListView12.Items(i).SubItems((5)).Text = stdxz
+
+            Next
+        Catch ex As Exception
+
+        End Try
+
+
+
+        Try
+            ' Standard error is deviation over sqrt(n): deviation 5 over 4 readings gives 2.5.
+            For y = 1 To 5
+                ListView12.Items(y - 1).SubItems((6)).Text = (ListView12.Items(y - 1).SubItems((4)).Text) / (Math.Sqrt(ListView10.Items.Count))
+                ListView12.Items(y - 1).SubItems((7)).Text = (ListView12.Items(y - 1).SubItems((5)).Text) / (Math.Sqrt(ListView11.Items.Count))
+            Next
+
+        Catch ex As Exception
+
+        End Try
+
+    End Sub
+
+    Private Sub Button16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button16.Click
+        ListView10.Items.Clear()
+        ListView11.Items.Clear()
+        For row = 1 To ListView12.Items.Count
+            ListView12.Items(row - 1).SubItems(0).Text = ListView12.Items(row - 1).SubItems(0).Text
+            ListView12.Items(row - 1).SubItems(1).Text = ListView12.Items(row - 1).SubItems(1).Text
+            ' Zeroing the mean in row 3 makes the plot handlers use three phases until it is set
+            ' again.
+            For column1 = 2 To ListView12.Columns.Count
+                ListView12.Items(row - 1).SubItems(column1).Text = 0
+            Next
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Clears the same series as the plot handler, chosen by the same three-or-four phase test.
+    ''' </summary>
+    Private Sub Button23_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim n1, n2 As Integer
+        If ListView12.Items(3).SubItems(2).Text = 0 Then
+            n1 = 2
+            n2 = 6
+        Else
+            n1 = 3
+            n2 = 7
+        End If
+
+        For row = 1 To n1 + 1
+            Chart4.Series(row - 1).Points.Clear()
+            Chart3.Series(row - 1).Points.Clear()
+        Next
+        For row = 4 To n2 + 1
+            Chart4.Series(row - 1).Points.Clear()
+            Chart3.Series(row - 1).Points.Clear()
+        Next
+
+    End Sub
+
+
+
+End Class
