@@ -39,7 +39,7 @@ Partial Public Class Form1
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
 
         Mysqlcon = New MySqlConnection
-        Mysqlcon.ConnectionString = "server=sql12.freemysqlhosting.net;userid='" & TextBox6.Text & "';password='" _
+        Mysqlcon.ConnectionString = "server=" & My.Settings.Server & ";userid='" & TextBox6.Text & "';password='" _
            & TextBox2.Text & "';database='" & TextBox1.Text & "'"
         Dim sAdapt As MySqlDataAdapter
         Dim dtable As DataTable
@@ -84,7 +84,7 @@ Partial Public Class Form1
     Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
 
         Mysqlcon = New MySqlConnection
-        Mysqlcon.ConnectionString = "server=sql12.freemysqlhosting.net;userid='" & TextBox6.Text & "';password='" _
+        Mysqlcon.ConnectionString = "server=" & My.Settings.Server & ";userid='" & TextBox6.Text & "';password='" _
            & TextBox2.Text & "';database='" & TextBox1.Text & "'"
         Dim reader As MySqlDataReader
         Try
@@ -133,7 +133,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
         Mysqlcon = New MySqlConnection
-        Mysqlcon.ConnectionString = "server=sql12.freemysqlhosting.net;userid='" & TextBox6.Text & "';password='" _
+        Mysqlcon.ConnectionString = "server=" & My.Settings.Server & ";userid='" & TextBox6.Text & "';password='" _
            & TextBox2.Text & "';database='" & TextBox1.Text & "'"
         Dim reader As MySqlDataReader
         Try
@@ -174,7 +174,7 @@ Partial Public Class Form1
 
                 If answer = DialogResult.Yes Then
                     Mysqlcon = New MySqlConnection
-                    Mysqlcon.ConnectionString = "server=sql12.freemysqlhosting.net;userid='" & TextBox6.Text & "';password='" _
+                    Mysqlcon.ConnectionString = "server=" & My.Settings.Server & ";userid='" & TextBox6.Text & "';password='" _
                        & TextBox2.Text & "';database='" & TextBox1.Text & "'"
                     Mysqlcon.Close()
 
@@ -218,7 +218,7 @@ Partial Public Class Form1
                         ' The Temperature table is emptied after the configuration is saved, so
                         ' readings in the database belong only to this run.
                         Mysqlcon = New MySqlConnection
-                        Mysqlcon.ConnectionString = "server=sql12.freemysqlhosting.net;userid='" & TextBox6.Text & "';password='" _
+                        Mysqlcon.ConnectionString = "server=" & My.Settings.Server & ";userid='" & TextBox6.Text & "';password='" _
                            & TextBox2.Text & "';database='" & TextBox1.Text & "'"
                         Try
                             Mysqlcon.Open()
@@ -343,7 +343,7 @@ Partial Public Class Form1
                             End If
 
                             Mysqlcon = New MySqlConnection
-                            Mysqlcon.ConnectionString = "server=sql12.freemysqlhosting.net;userid='" & TextBox6.Text & "';password='" _
+                            Mysqlcon.ConnectionString = "server=" & My.Settings.Server & ";userid='" & TextBox6.Text & "';password='" _
                                & TextBox2.Text & "';database='" & TextBox1.Text & "'"
                             Dim reader As MySqlDataReader
                             Try
@@ -457,7 +457,7 @@ Partial Public Class Form1
                 Exit Sub
             Else
                 Mysqlcon = New MySqlConnection
-                Mysqlcon.ConnectionString = "server=sql12.freemysqlhosting.net;userid='" & TextBox6.Text & "';password='" _
+                Mysqlcon.ConnectionString = "server=" & My.Settings.Server & ";userid='" & TextBox6.Text & "';password='" _
                    & TextBox2.Text & "';database='" & TextBox1.Text & "'"
 
                 Try

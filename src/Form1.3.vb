@@ -18,7 +18,7 @@ Partial Public Class Form1
         ' effect only after it is closed.
         If sconnection.State = ConnectionState.Closed Then
             Dim csb As New MySqlConnectionStringBuilder()
-            csb.Server = "sql12.freemysqlhosting.net"
+            csb.Server = My.Settings.Server
             csb.UserID = TextBox6.Text
             csb.Password = TextBox2.Text
             csb.Database = TextBox1.Text

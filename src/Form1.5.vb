@@ -14,7 +14,6 @@ Partial Public Class Form1
     ''' tables, redraws both charts and ticks the tolerance boxes.
     ''' </summary>
     Private Sub Button43_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button43.Click
-        Dim i As Integer
         Try
             For i = 0 To 7
                 Chart4.Series(i).Points.Clear()

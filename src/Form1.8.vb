@@ -242,7 +242,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' Clears the same series as the plot handler, chosen by the same three-or-four phase test.
     ''' </summary>
-    Private Sub Button23_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button23_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button23.Click
         Dim n1, n2 As Integer
         If ListView12.Items(3).SubItems(2).Text = 0 Then
             n1 = 2

@@ -12,7 +12,7 @@ Partial Public Class Form1
     ''' TextBox43 and TextBox44. The limits are exclusive, so with limits 10 and 20 a reading of 20
     ''' is not plotted.
     ''' </summary>
-    Private Sub Button10_Click_2(sender As System.Object, e As System.EventArgs)
+    Private Sub Button10_Click_2(sender As System.Object, e As System.EventArgs) Handles Button10.Click
         ' Clearing first keeps a repeated click from adding the same points again.
         Chart1.Series(0).Points.Clear()
         Chart2.Series(0).Points.Clear()
@@ -99,9 +99,9 @@ Partial Public Class Form1
     ''' <summary>
     ''' Replaces the saved configuration: empties Config, then inserts one row per ListView5 item.
     ''' </summary>
-    Private Sub Button13_Click_2(sender As System.Object, e As System.EventArgs)
+    Private Sub Button13_Click_2(sender As System.Object, e As System.EventArgs) Handles Button13.Click
         Mysqlcon = New MySqlConnection
-        Mysqlcon.ConnectionString = "server=sql12.freemysqlhosting.net;userid='" & TextBox6.Text & "';password='" & TextBox2.Text & "';database='" & TextBox1.Text & "'"
+        Mysqlcon.ConnectionString = "server=" & My.Settings.Server & ";userid='" & TextBox6.Text & "';password='" & TextBox2.Text & "';database='" & TextBox1.Text & "'"
         Dim reader As MySqlDataReader
         Dim query As String
         Mysqlcon.Close()
@@ -126,7 +126,7 @@ Partial Public Class Form1
         ' A new connection is needed because the previous one was disposed in Finally. This part
         ' runs even when the truncate failed.
         Mysqlcon = New MySqlConnection
-        Mysqlcon.ConnectionString = "server=sql12.freemysqlhosting.net;userid='" & TextBox6.Text & "';password='" & TextBox2.Text & "';database='" & TextBox1.Text & "'"
+        Mysqlcon.ConnectionString = "server=" & My.Settings.Server & ";userid='" & TextBox6.Text & "';password='" & TextBox2.Text & "';database='" & TextBox1.Text & "'"
         Dim reader2 As MySqlDataReader
         Mysqlcon.Open()
         query = "TRUNCATE TABLE `" & TextBox1.Text.Replace("`", "``") & "`.Config"
@@ -161,9 +161,9 @@ Partial Public Class Form1
     ''' <summary>
     ''' Empties the saved configuration and the Codes column of ListView5.
     ''' </summary>
-    Private Sub Button14_Click_1(sender As System.Object, e As System.EventArgs)
+    Private Sub Button14_Click_1(sender As System.Object, e As System.EventArgs) Handles Button14.Click
         Mysqlcon = New MySqlConnection
-        Mysqlcon.ConnectionString = "server=sql12.freemysqlhosting.net;userid='" & TextBox6.Text & "';password='" & TextBox2.Text & "';database='" & TextBox1.Text & "'"
+        Mysqlcon.ConnectionString = "server=" & My.Settings.Server & ";userid='" & TextBox6.Text & "';password='" & TextBox2.Text & "';database='" & TextBox1.Text & "'"
         Dim reader As MySqlDataReader
         Dim query As String
         Try

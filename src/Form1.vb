@@ -90,7 +90,7 @@ Partial Public Class Form1
         ' The builder quotes each value, so a password containing ';' or '=' cannot break the
         ' connection string.
         Dim builder As New MySqlConnectionStringBuilder()
-        builder.Server = "sql12.freemysqlhosting.net"
+        builder.Server = My.Settings.Server
         ' Empty text boxes are passed through unchanged. The failure then only shows up when Open
         ' is called.
         builder.UserID = TextBox6.Text
