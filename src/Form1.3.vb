@@ -3,7 +3,7 @@ Imports MySql.Data.MySqlClient
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Public sconnection As MySqlConnection
+    Public sconnection As New MySqlConnection
     Friend WithEvents TextBox43 As System.Windows.Forms.TextBox
     Friend WithEvents TextBox44 As System.Windows.Forms.TextBox
     Friend WithEvents TextBox36 As System.Windows.Forms.TextBox

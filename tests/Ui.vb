@@ -7,13 +7,21 @@ Public Module Ui
     Public YesNoAnswer As DialogResult = DialogResult.Yes
     ''' <summary>The file name typed into the next save dialog; Nothing cancels it.</summary>
     Public SavePath As String
+    Public ReadOnly Errors As New List(Of Exception)
 
     Private WithEvents Answerer As New Timer With {.Interval = 50}
     Private Const Hidden = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
 
-    ''' <summary>My.Application's OnCreateMainForm makes Form1; Show runs its Load.</summary>
+    ''' <summary>
+    ''' Points the Server setting at this machine; then My.Application's OnCreateMainForm makes Form1
+    ''' and Show runs its Load.
+    ''' </summary>
     Public Function StartForm() As Form1
+        workbenchvb.My.MySettings.Default("Server") = "127.0.0.1"
         Shown.Clear()
+        Errors.Clear()
+        RemoveHandler Application.ThreadException, AddressOf Failed
+        AddHandler Application.ThreadException, AddressOf Failed
         YesNoAnswer = DialogResult.Yes
         Answerer.Start()
         Dim app As New workbenchvb.My.MyApplication
@@ -52,6 +60,11 @@ Public Module Ui
             Application.DoEvents()
             Threading.Thread.Sleep(5)
         Loop While Date.Now < until
+    End Sub
+
+    ''' <summary>An exception a timer tick let out is kept, not shown in a dialog.</summary>
+    Private Sub Failed(sender As Object, e As Threading.ThreadExceptionEventArgs)
+        Errors.Add(e.Exception)
     End Sub
 
     Private Sub Answer(sender As Object, e As EventArgs) Handles Answerer.Tick
