@@ -301,7 +301,7 @@ Partial Public Class Form1
                     ' Row 8 of the configuration list holds the alarm limit and row 7 selects
                     ' which reading it applies to. A tripped alarm stops both timers and leaves
                     ' the port open.
-                    If data(0) > ListView5.Items(8).SubItems(2).Text And ListView5.Items(7).SubItems(2).Text = "Temperature (Deg C)" Then
+                    If CDbl(data(0)) > CDbl(ListView5.Items(8).SubItems(2).Text) And ListView5.Items(7).SubItems(2).Text = "Temperature (Deg C)" Then
                         Timer2.Enabled = False
                         Timer2.Stop()
                         Timer1.Enabled = False
@@ -309,7 +309,7 @@ Partial Public Class Form1
                         MsgBox("Overheating occured")
                         Exit Sub
 
-                    ElseIf data(1) > ListView5.Items(8).SubItems(2).Text And ListView5.Items(7).SubItems(2).Text = "Magnetic (mG)" Then          'check magnetic gauss alarm
+                    ElseIf CDbl(data(1)) > CDbl(ListView5.Items(8).SubItems(2).Text) And ListView5.Items(7).SubItems(2).Text = "Magnetic (mG)" Then          'check magnetic gauss alarm
                         Timer2.Enabled = False
                         Timer2.Stop()
                         Timer1.Enabled = False
@@ -319,7 +319,7 @@ Partial Public Class Form1
 
                     Else
                         'Validate the retrieved data and plotting into the datagrids and chart
-                        If IsNumeric(data(0)) And data(0) > ListView5.Items(5).SubItems(2).Text And data(0) <> "" And data(0) < ListView5.Items(3).SubItems(2).Text And IsNumeric(data(1)) And data(1) > ListView5.Items(6).SubItems(2).Text And data(1) <> "" And data(1) < ListView5.Items(4).SubItems(2).Text Then
+                        If IsNumeric(data(0)) And CDbl(data(0)) > CDbl(ListView5.Items(5).SubItems(2).Text) And data(0) <> "" And CDbl(data(0)) < CDbl(ListView5.Items(3).SubItems(2).Text) And IsNumeric(data(1)) And CDbl(data(1)) > CDbl(ListView5.Items(6).SubItems(2).Text) And data(1) <> "" And CDbl(data(1)) < CDbl(ListView5.Items(4).SubItems(2).Text) Then
 
                             ' Only reached when both readings are numeric and lie strictly between
                             ' their limits: temperature between rows 5 and 3, magnetization
