@@ -55,10 +55,10 @@ Partial Public Class Form1
 
         End Try
 
-        ' Pads the first three rows with 0 cells, one per ListView3 column, so the fixed indexes 3
-        ' to 10 written below exist. The padded 0 is also the starting value of the running
-        ' average and the spread.
-        For j As Integer = 1 To 3
+        ' Pads every phase row with 0 cells, one per ListView3 column, so the fixed indexes 3 to 10
+        ' written below and read by the run tables exist. The padded 0 is also the starting value
+        ' of the running average and the spread.
+        For j As Integer = 1 To ListView3.Items.Count
             For i As Integer = 1 To ListView3.Columns.Count
                 ListView3.Items(j - 1).SubItems.Add(0)
                 ListView8.Items(j - 1).SubItems.Add(0)

@@ -192,8 +192,8 @@ Partial Public Class Form1
             ' Row i uses reading column i + 1. With three phases the fourth column is missing, the
             ' throw is caught, and rows 0 to 2 keep their results.
             For i = 0 To 3
-
-
+                stdxy = 0
+                stdxz = 0
                 For x = 0 To ListView10.Items.Count - 1
                     ' Starting from zero, keeping the root of the running sum gives sqrt(Σ(v −
                     ' mean)² / n) after the last row; 10 and 20 around 15 give sqrt((25 + 25) / 2)

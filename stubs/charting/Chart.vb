@@ -49,8 +49,8 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
         End Sub
 
-        ' Paints the first chart area: X by category (distinct X labels in first-seen order),
-        ' Y from the axis limits or fitted to every Y value of its series.
+        ' Paints the first chart area: as with text X values, each series' points stand at their
+        ' index, labelled from the longest series; Y from the axis limits or fitted to every Y value.
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
             MyBase.OnPaint(e)
             Dim g As Graphics = e.Graphics
@@ -60,13 +60,12 @@ Namespace System.Windows.Forms.DataVisualization.Charting
 
             Dim shown As New List(Of Series)
             Dim names As New List(Of String)
-            Dim category As New Dictionary(Of String, Integer)
             Dim low As Double = Double.MaxValue, high As Double = Double.MinValue
             For Each s As Series In Me.Series
                 If s.ChartArea <> "" AndAlso s.ChartArea <> area.Name Then Continue For
                 shown.Add(s)
+                If s.Points.Count > names.Count Then names = s.Points.Select(Function(p) LabelOf(p)).ToList()
                 For Each p As DataPoint In s.Points
-                    If Not category.ContainsKey(LabelOf(p)) Then category.Add(LabelOf(p), names.Count) : names.Add(LabelOf(p))
                     For Each y As Double In If(p.YValues, New Double() {})
                         If Finite(y) Then low = Math.Min(low, y) : high = Math.Max(high, y)
                     Next
@@ -138,17 +137,16 @@ Namespace System.Windows.Forms.DataVisualization.Charting
             g.SetClip(Rectangle.Inflate(plot, 3, 3))
             For si As Integer = 0 To shown.Count - 1
                 Dim s As Series = shown(si)
-                Dim ordered = s.Points.Where(Function(p) p.YValues IsNot Nothing AndAlso p.YValues.Length > 0) _
-                                      .OrderBy(Function(p) category(LabelOf(p))).ToList()
+                Dim ordered = s.Points.Where(Function(p) p.YValues IsNot Nothing AndAlso p.YValues.Length > 0).ToList()
                 Using pen As New Pen(Palette(si Mod Palette.Length), 2), brush As New SolidBrush(Palette(si Mod Palette.Length))
                     If s.ChartType = SeriesChartType.Line Then
                         Dim line As PointF() = ordered.Where(Function(p) Finite(p.YValues(0))) _
-                            .Select(Function(p) New PointF(toX(category(LabelOf(p))), toY(p.YValues(0)))).ToArray()
+                            .Select(Function(p) New PointF(toX(s.Points.IndexOf(p)), toY(p.YValues(0)))).ToArray()
                         If line.Length > 1 Then g.DrawLines(pen, line)
                         If line.Length = 1 Then g.FillEllipse(brush, line(0).X - 3, line(0).Y - 3, 6, 6)
                     End If
                     For Each p As DataPoint In ordered
-                        Dim x As Single = toX(category(LabelOf(p)))
+                        Dim x As Single = toX(s.Points.IndexOf(p))
                         If s.ChartType = SeriesChartType.Point AndAlso Finite(p.YValues(0)) Then
                             g.FillEllipse(brush, x - 3, toY(p.YValues(0)) - 3, 6, 6)
                         ElseIf s.ChartType = SeriesChartType.ErrorBar AndAlso p.YValues.Length >= 3 AndAlso Finite(p.YValues(1)) AndAlso Finite(p.YValues(2)) Then
@@ -169,7 +167,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
                     Dim v As Double = p.YValues(0)
                     If Not Finite(v) OrElse v < yMin OrElse v > yMax Then Continue For
                     Using brush As New SolidBrush(p.LabelForeColor)
-                        g.DrawString(p.Label, Font, brush, toX(category(LabelOf(p))) + 4, toY(v) - lineHeight)
+                        g.DrawString(p.Label, Font, brush, toX(s.Points.IndexOf(p)) + 4, toY(v) - lineHeight)
                     End Using
                 Next
             Next

@@ -1,0 +1,135 @@
+''' <summary>Jobs 15 to 19 and 22 to 25, on the form after Analyse has run on Db.Cycle.</summary>
+<TestFixture>
+Public Class AnalysisTests
+    Private form As Form1
+
+    <SetUp>
+    Public Sub Analyse()
+        Db.Empty()
+        Db.AddReadings(Db.Cycle)
+        form = Ui.StartForm()
+        Db.Login(form)
+        form.TextBox14.Text = "255"
+        Ui.Click(form.Button28)
+        Ui.Shown.Clear()
+    End Sub
+
+    <TearDown>
+    Public Sub Close()
+        Assert.That(Ui.Errors, [Is].Empty)
+        Ui.CloseForm(form)
+    End Sub
+
+    Private Shared Function Cells(item As ListViewItem, first As Integer, count As Integer) As String()
+        Return item.SubItems.Cast(Of ListViewItem.ListViewSubItem).Skip(first).Take(count).Select(Function(s) s.Text).ToArray()
+    End Function
+
+    Private Shared Function Numbers(item As ListViewItem, first As Integer, count As Integer) As Double()
+        Return Cells(item, first, count).Select(Function(s) CDbl(s)).ToArray()
+    End Function
+
+    ''' <summary>Job 15: the stages in order, the deltas and each phase's first and last reading.</summary>
+    <Test>
+    Public Sub AnalyseLabelsTheStagesAndFindsEachPhase()
+        Dim rows = form.ListView1.Items.Cast(Of ListViewItem)
+        Assert.That(rows.Select(Function(r) r.SubItems(6).Text).Distinct(), [Is].EqualTo({"Initial", "Denaturation", "Initial to Annealing", "Annealing",
+            "Initial to Extension", "Extension", "Initial to Finishing", "Finishing", "End Point"}))
+        Assert.That(rows.Select(Function(r) CDbl(r.SubItems(4).Text)), [Is].EqualTo({0, 0, 0.5, 34, 34, 1.5, -20.5, -15, -6, 2, 9, 6, 2, -43, -25, -2, -2}))
+        Assert.That(rows.Select(Function(r) CDbl(r.SubItems(5).Text)).Distinct(), [Is].EqualTo({0, 10}))
+        Assert.That(form.ListView6.Items.Cast(Of ListViewItem).Select(Function(i) String.Join(" ", Cells(i, 0, 5))),
+                    [Is].EqualTo({"Denaturation 94 340 5 10:00:04", "Annealing 54 380 9 10:00:08", "Extension 71 410 12 10:00:11", "Finishing 5 440 15 10:00:14"}))
+        Assert.That(form.ListView7.Items.Cast(Of ListViewItem).Select(Function(i) String.Join(" ", Cells(i, 0, 5))),
+                    [Is].EqualTo({"Denaturation 95.5 350 6 10:00:05", "Annealing 56 390 10 10:00:09", "Extension 73 420 13 10:00:12", "Finishing 3 450 16 10:00:15"}))
+    End Sub
+
+    ''' <summary>
+    ''' The handler's own rules for one phase of two readings a second apart (a span N of 1): the
+    ''' average halves from 0, the spread folds each reading's distance from the running average.
+    ''' </summary>
+    Private Shared Function Expected(first As Double, last As Double, reference As Double) As Double()
+        Dim average1 = first / 2, average = (last + average1) / 2
+        Dim spread = Math.Sqrt((last - average) ^ 2 + (first - average1) ^ 2)
+        Return {1, Math.Max(first, last), Math.Min(first, last), average, spread, Math.Abs(last - first), average - reference, spread, 1}
+    End Function
+
+    ''' <summary>Job 16: duration, extremes, average, spread, offset, error and run of each phase.</summary>
+    <Test>
+    Public Sub PhaseStatisticsFollowTheHandlersFormulas()
+        Dim temperatures = {Expected(94, 95.5, 95), Expected(54, 56, 55), Expected(71, 73, 72)}
+        Dim fluxes = {Expected(340, 350, 0), Expected(380, 390, 0), Expected(410, 420, 0)}
+        For row = 0 To 2
+            Assert.That(Numbers(form.ListView3.Items(row), 2, 9), [Is].EqualTo(temperatures(row)).Within(0.000000001), "ListView3 row " & row)
+            Assert.That(Numbers(form.ListView8.Items(row), 2, 9), [Is].EqualTo(fluxes(row)).Within(0.000000001), "ListView8 row " & row)
+        Next
+        Assert.That(form.CheckBox5.Checked, [Is].True, "|260 - 255| < 10")
+        Assert.That(form.CheckBox1.Checked Or form.CheckBox7.Checked, [Is].False)
+    End Sub
+
+    ''' <summary>Job 17: Plot charts the rows within the limits and each phase; Refresh redraws without doubling.</summary>
+    <Test>
+    Public Sub PlotAndRefreshCharts()
+        Assert.That(form.Chart1.Series(0).Points.Count, [Is].EqualTo(17))
+        Assert.That(form.Chart6.Series(0).Points.Select(Function(p) p.AxisLabel), [Is].EqualTo({"Denaturation(1)", "Annealing(1)", "Extension(1)", "Finishing(0)"}))
+        Assert.That(form.Chart6.Series(0).Points(0).YValues, [Is].EqualTo({71.25, 71.25 + 52.8872621715286, 71.25 - 52.8872621715286}).Within(0.000000001))
+        Assert.That(form.Chart7.Series(1).Points(0).Label, [Is].EqualTo("260.00 mG"))
+        form.TextBox37.Text = "90"
+        Ui.Click(form.Button10)
+        Assert.That(form.Chart1.Series(0).Points.Count, [Is].EqualTo(15), "94 and 95.5 are past the upper limit")
+        Assert.That(form.Chart2.Series(0).Points.Count, [Is].EqualTo(17))
+    End Sub
+
+    ''' <summary>Jobs 18 and 19: Reset Tables keeps the four phase rows; Plot Phases redraws Chart6/Chart7 from them.</summary>
+    <Test>
+    Public Sub ResetTablesAndPlotPhases()
+        form.ListView3.Items(0).SubItems(5).Text = "90"
+        Ui.Click(form.Button20)
+        Assert.That(form.Chart6.Series(1).Points.Select(Function(p) p.Label), [Is].EqualTo({"90.00°C", "41.50°C", "54.25°C", "0.00°C"}))
+        Assert.That(form.Chart7.Series(0).Points.Count, [Is].EqualTo(4))
+        Ui.Click(form.Button41)
+        For Each list In {form.ListView3, form.ListView8}
+            Assert.That(list.Items.Cast(Of ListViewItem).Select(Function(i) String.Join(" ", Cells(i, 0, 99))),
+                        [Is].EqualTo({"1 Denaturation", "2 Annealing", "3 Extension", "4 Finishing"}))
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Jobs 22 to 25: Add Run and Add Run and Plot append the phase averages and recompute the
+    ''' summary; Plot Runs and Clear Run Charts; Clear Runs; Load from Runs.
+    ''' </summary>
+    <Test>
+    Public Sub RunsAreAddedSummarisedPlottedClearedAndLoaded()
+        Assert.That(Cells(form.ListView10.Items(0), 0, 5), [Is].EqualTo({"1", "71.25", "41.5", "54.25", "0"}))
+        Assert.That(form.TextBox7.Text, [Is].EqualTo("2"))
+        Ui.Click(form.Button37)
+        Assert.That(Ui.Shown, [Is].EqualTo({"there is no additional data"}))
+
+        form.ListView3.Items(0).SubItems(5).Text = "81.25"
+        Ui.Click(form.Button11)
+        Assert.That(Cells(form.ListView10.Items(1), 0, 5), [Is].EqualTo({"2", "81.25", "41.5", "54.25", "0"}))
+        Assert.That(form.TextBox7.Text, [Is].EqualTo("3"))
+        Assert.That(Numbers(form.ListView12.Items(0), 2, 6), [Is].EqualTo({76.25, 260, 5, 0, 5 / Math.Sqrt(2), 0}).Within(0.000000001))
+        Assert.That(Numbers(form.ListView12.Items(1), 2, 6), [Is].EqualTo({41.5, 290, 0, 0, 0, 0}))
+
+        Ui.Click(form.Button37)
+        Assert.That(form.ListView11.Items.Count, [Is].EqualTo(3))
+        Assert.That(form.TextBox7.Text, [Is].EqualTo("4"))
+        Assert.That(form.ListView12.Items(0).SubItems(2).Text, [Is].EqualTo(CStr(((71.25 + 81.25) / 2 + 81.25) / 2)))
+
+        For Each choice In {"Temperature vs Thermal Phase", "Flux Magnetic vs Thermal Phase", "All"}
+            form.ComboBox9.Text = choice
+            Ui.Click(form.Button15)
+            Assert.That({form.Chart4, form.Chart3}.Select(Function(c) c.Series(0).Points.Count + c.Series(4).Points.Count),
+                        [Is].EqualTo(If(choice = "All", {6, 6}, If(choice.StartsWith("Temperature"), {6, 0}, {0, 6}))), choice)
+        Next
+        Ui.Click(form.Button23)
+        Assert.That(form.Chart4.Series.Concat(form.Chart3.Series).Sum(Function(s) s.Points.Count), [Is].EqualTo(0))
+
+        Ui.Click(form.Button5)
+        Assert.That({form.TextBox60, form.TextBox69, form.TextBox14, form.TextBox63}.Select(Function(t) t.Text),
+                    [Is].EqualTo({form.ListView12.Items(0).SubItems(2).Text, form.ListView12.Items(0).SubItems(4).Text, form.ListView12.Items(0).SubItems(3).Text, "0"}))
+
+        Ui.Click(form.Button16)
+        Assert.That(form.ListView10.Items.Count + form.ListView11.Items.Count, [Is].EqualTo(0))
+        Assert.That(form.ListView12.Items.Cast(Of ListViewItem).SelectMany(Function(i) Cells(i, 2, 99)).Distinct(), [Is].EqualTo({"0"}))
+    End Sub
+End Class
