@@ -1,4 +1,4 @@
-''' <summary>Jobs 15 to 19 and 22 to 25, on the form after Analyse has run on Db.Cycle.</summary>
+''' <summary>Jobs 15 to 25, on the form after Analyse has run on Db.Cycle.</summary>
 <TestFixture>
 Public Class AnalysisTests
     Private form As Form1
@@ -131,5 +131,44 @@ Public Class AnalysisTests
         Ui.Click(form.Button16)
         Assert.That(form.ListView10.Items.Count + form.ListView11.Items.Count, [Is].EqualTo(0))
         Assert.That(form.ListView12.Items.Cast(Of ListViewItem).SelectMany(Function(i) Cells(i, 2, 99)).Distinct(), [Is].EqualTo({"0"}))
+    End Sub
+
+    Private Shared Function Saved(export As Button, excel As Boolean) As String()
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString() & If(excel, ".tsv", ".txt"))
+        Environment.SetEnvironmentVariable("WORKBENCH_EXCEL_OUT", file)
+        Ui.SavePath = file
+        Ui.Click(export)
+        Ui.Pump(300)
+        Return IO.File.ReadAllText(file).Split({vbCrLf, vbLf}, StringSplitOptions.None)
+    End Function
+
+    Private Shared Function Joined(list As ListView, separator As String, count As Integer) As String()
+        Dim head = String.Join(separator, list.Columns.Cast(Of ColumnHeader).Select(Function(c) c.Text))
+        Return {head}.Concat(list.Items.Cast(Of ListViewItem).Take(count).Select(Function(i) String.Join(separator, Cells(i, 0, list.Columns.Count)))).ToArray()
+    End Function
+
+    ''' <summary>Job 20: the readings to a text file (nothing when the dialog is cancelled) and to a sheet.</summary>
+    <Test>
+    Public Sub ExportTheReadings()
+        Dim text = Saved(form.Button21, False)
+        Assert.That(text(0), [Is].EqualTo("No | Time | Temperature | Magnetization | dT | dM | Stage"))
+        Assert.That(text.Skip(1).Take(17), [Is].EqualTo(form.ListView1.Items.Cast(Of ListViewItem).Select(Function(i) String.Join(" | ", Cells(i, 0, 4)))))
+        Assert.That(text(1), [Is].EqualTo("1 | 10:00:00 | 25 | 300"))
+        Dim before = IO.Directory.GetFiles(".").Length
+        Ui.SavePath = Nothing
+        Ui.Click(form.Button21)
+        Assert.That(IO.Directory.GetFiles(".").Length, [Is].EqualTo(before))
+        Assert.That(Saved(form.Button29, True).Take(18), [Is].EqualTo(Joined(form.ListView1, vbTab, 17)))
+    End Sub
+
+    ''' <summary>Job 21: both phase tables to a text file, and to a sheet from rows 1 and 7.</summary>
+    <Test>
+    Public Sub ExportThePhaseTables()
+        Dim text = Saved(form.Button42, False)
+        Assert.That(text.Take(13), [Is].EqualTo({"Temperature Calibration Data", " "}.Concat(Joined(form.ListView3, " | ", 3)).
+            Concat({" ", "Magnetization Calibration Data"}).Concat(Joined(form.ListView8, " | ", 3)).Concat({""})))
+        Dim sheet = Saved(form.Button40, True)
+        Assert.That(sheet.Take(5), [Is].EqualTo(Joined(form.ListView3, vbTab, 4)))
+        Assert.That(sheet.Skip(6).Take(5), [Is].EqualTo(Joined(form.ListView8, vbTab, 4)))
     End Sub
 End Class

@@ -73,6 +73,16 @@ Public Module Ui
                 Shown.Add(CStr(box.GetType().GetField("msgbox_text", Hidden).GetValue(box)))
                 Dim buttons As MessageBoxButtons = box.GetType().GetField("msgbox_buttons", Hidden).GetValue(box)
                 box.DialogResult = If(buttons = MessageBoxButtons.YesNo, YesNoAnswer, DialogResult.OK)
+            ElseIf box.Tag Is Nothing AndAlso box.GetType().Name = "DialogForm" Then
+                box.Tag = "answered"
+                Dim dialog = box.GetType().GetField("owner", Hidden).GetValue(box)
+                Dim field = Function(name As String) GetType(FileDialog).GetField(name, Hidden).GetValue(dialog)
+                If SavePath Is Nothing Then
+                    CType(field("cancelButton"), Button).PerformClick()
+                Else
+                    CType(field("fileNameComboBox"), ComboBox).Text = SavePath
+                    CType(field("openSaveButton"), Button).PerformClick()
+                End If
             End If
         Next
     End Sub
