@@ -1,23 +1,19 @@
 ''' <summary>Jobs 15 to 25, on the form after Analyse has run on Db.Cycle.</summary>
 <TestFixture>
 Public Class AnalysisTests
-    Private form As Form1
+    Inherits FormTest
 
     <SetUp>
     Public Sub Analyse()
-        Db.Empty()
         Db.AddReadings(Db.Cycle)
-        form = Ui.StartForm()
-        Db.Login(form)
         form.TextBox14.Text = "255"
         Ui.Click(form.Button28)
         Ui.Shown.Clear()
     End Sub
 
     <TearDown>
-    Public Sub Close()
+    Public Sub NoErrors()
         Assert.That(Ui.Errors, [Is].Empty)
-        Ui.CloseForm(form)
     End Sub
 
     Private Shared Function Cells(item As ListViewItem, first As Integer, count As Integer) As String()

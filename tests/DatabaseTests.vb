@@ -1,19 +1,6 @@
 <TestFixture>
 Public Class DatabaseTests
-    Private form As Form1
-
-    <SetUp>
-    Public Sub Start()
-        Db.Empty()
-        form = Ui.StartForm()
-        Db.Login(form)
-        Ui.Shown.Clear()
-    End Sub
-
-    <TearDown>
-    Public Sub Close()
-        Ui.CloseForm(form)
-    End Sub
+    Inherits FormTest
 
     ''' <summary>Job 2: Connect, with the right password and a wrong one.</summary>
     <Test>

@@ -1,18 +1,9 @@
 <TestFixture>
 Public Class DeviceTests
-    Private form As Form1
-
-    <SetUp>
-    Public Sub Start()
-        Db.Empty()
-        form = Ui.StartForm()
-        Db.Login(form)
-        Ui.Shown.Clear()
-    End Sub
+    Inherits FormTest
 
     <TearDown>
-    Public Sub Close()
-        Ui.CloseForm(form)
+    Public Sub StopDevice()
         If IO.File.Exists("/dev/ttyUSB0") Then Device.Stop()
     End Sub
 

@@ -203,14 +203,13 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         End Property
     End Class
 
-    Public Class SeriesCollection
-        Inherits System.Collections.ObjectModel.Collection(Of Series)
+    ' A collection that repaints its chart when it changes.
+    Public Class ChartCollection(Of T)
+        Inherits System.Collections.ObjectModel.Collection(Of T)
 
-        ' The chart to repaint when series or their points change.
         Friend Property Owner As Chart
 
-        Protected Overrides Sub InsertItem(index As Integer, item As Series)
-            item.Points.Owner = Owner
+        Protected Overrides Sub InsertItem(index As Integer, item As T)
             MyBase.InsertItem(index, item)
             Owner?.Invalidate()
         End Sub
@@ -223,6 +222,15 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         Protected Overrides Sub ClearItems()
             MyBase.ClearItems()
             Owner?.Invalidate()
+        End Sub
+    End Class
+
+    Public Class SeriesCollection
+        Inherits ChartCollection(Of Series)
+
+        Protected Overrides Sub InsertItem(index As Integer, item As Series)
+            item.Points.Owner = Owner
+            MyBase.InsertItem(index, item)
         End Sub
     End Class
 
@@ -266,24 +274,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
     End Class
 
     Public Class DataPointCollection
-        Inherits System.Collections.ObjectModel.Collection(Of DataPoint)
-
-        Friend Property Owner As Chart
-
-        Protected Overrides Sub InsertItem(index As Integer, item As DataPoint)
-            MyBase.InsertItem(index, item)
-            Owner?.Invalidate()
-        End Sub
-
-        Protected Overrides Sub RemoveItem(index As Integer)
-            MyBase.RemoveItem(index)
-            Owner?.Invalidate()
-        End Sub
-
-        Protected Overrides Sub ClearItems()
-            MyBase.ClearItems()
-            Owner?.Invalidate()
-        End Sub
+        Inherits ChartCollection(Of DataPoint)
 
         ' The X value is kept as the point's category label; every Y value is kept in order.
         Public Function AddXY(xValue As Object, ParamArray yValue() As Object) As Integer
