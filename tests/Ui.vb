@@ -4,7 +4,6 @@
 ''' </summary>
 Public Module Ui
     Public ReadOnly Shown As New List(Of String)
-    Public YesNoAnswer As DialogResult = DialogResult.Yes
     ''' <summary>The file name typed into the next save dialog; Nothing cancels it.</summary>
     Public SavePath As String
     Public ReadOnly Errors As New List(Of Exception)
@@ -22,7 +21,6 @@ Public Module Ui
         Errors.Clear()
         RemoveHandler Application.ThreadException, AddressOf Failed
         AddHandler Application.ThreadException, AddressOf Failed
-        YesNoAnswer = DialogResult.Yes
         Answerer.Start()
         Dim app As New workbenchvb.My.MyApplication
         Dim baseType = GetType(ApplicationServices.WindowsFormsApplicationBase)
@@ -72,7 +70,7 @@ Public Module Ui
             If box.GetType().Name = "MessageBoxForm" Then
                 Shown.Add(CStr(box.GetType().GetField("msgbox_text", Hidden).GetValue(box)))
                 Dim buttons As MessageBoxButtons = box.GetType().GetField("msgbox_buttons", Hidden).GetValue(box)
-                box.DialogResult = If(buttons = MessageBoxButtons.YesNo, YesNoAnswer, DialogResult.OK)
+                box.DialogResult = If(buttons = MessageBoxButtons.YesNo, DialogResult.Yes, DialogResult.OK)
             ElseIf box.Tag Is Nothing AndAlso box.GetType().Name = "DialogForm" Then
                 box.Tag = "answered"
                 Dim dialog = box.GetType().GetField("owner", Hidden).GetValue(box)

@@ -137,37 +137,38 @@ Namespace System.Windows.Forms.DataVisualization.Charting
             g.SetClip(Rectangle.Inflate(plot, 3, 3))
             For si As Integer = 0 To shown.Count - 1
                 Dim s As Series = shown(si)
-                Dim ordered = s.Points.Where(Function(p) p.YValues IsNot Nothing AndAlso p.YValues.Length > 0).ToList()
                 Using pen As New Pen(Palette(si Mod Palette.Length), 2), brush As New SolidBrush(Palette(si Mod Palette.Length))
-                    If s.ChartType = SeriesChartType.Line Then
-                        Dim line As PointF() = ordered.Where(Function(p) Finite(p.YValues(0))) _
-                            .Select(Function(p) New PointF(toX(s.Points.IndexOf(p)), toY(p.YValues(0)))).ToArray()
-                        If line.Length > 1 Then g.DrawLines(pen, line)
-                        If line.Length = 1 Then g.FillEllipse(brush, line(0).X - 3, line(0).Y - 3, 6, 6)
-                    End If
-                    For Each p As DataPoint In ordered
-                        Dim x As Single = toX(s.Points.IndexOf(p))
-                        If s.ChartType = SeriesChartType.Point AndAlso Finite(p.YValues(0)) Then
-                            g.FillEllipse(brush, x - 3, toY(p.YValues(0)) - 3, 6, 6)
-                        ElseIf s.ChartType = SeriesChartType.ErrorBar AndAlso p.YValues.Length >= 3 AndAlso Finite(p.YValues(1)) AndAlso Finite(p.YValues(2)) Then
-                            Dim y1 As Single = toY(p.YValues(1)), y2 As Single = toY(p.YValues(2))
+                    Dim line As New List(Of PointF)
+                    For i As Integer = 0 To s.Points.Count - 1
+                        Dim y As Double() = s.Points(i).YValues
+                        If y Is Nothing OrElse y.Length = 0 Then Continue For
+                        Dim x As Single = toX(i)
+                        If s.ChartType = SeriesChartType.Line AndAlso Finite(y(0)) Then
+                            line.Add(New PointF(x, toY(y(0))))
+                        ElseIf s.ChartType = SeriesChartType.Point AndAlso Finite(y(0)) Then
+                            g.FillEllipse(brush, x - 3, toY(y(0)) - 3, 6, 6)
+                        ElseIf s.ChartType = SeriesChartType.ErrorBar AndAlso y.Length >= 3 AndAlso Finite(y(1)) AndAlso Finite(y(2)) Then
+                            Dim y1 As Single = toY(y(1)), y2 As Single = toY(y(2))
                             g.DrawLine(pen, x, y1, x, y2)
                             g.DrawLine(pen, x - 5, y1, x + 5, y1)
                             g.DrawLine(pen, x - 5, y2, x + 5, y2)
                         End If
                     Next
+                    If line.Count > 1 Then g.DrawLines(pen, line.ToArray())
+                    If line.Count = 1 Then g.FillEllipse(brush, line(0).X - 3, line(0).Y - 3, 6, 6)
                 End Using
             Next
             g.ResetClip()
 
             ' Point labels beside their point; a transparent colour hides them.
             For Each s As Series In shown
-                For Each p As DataPoint In s.Points
+                For i As Integer = 0 To s.Points.Count - 1
+                    Dim p As DataPoint = s.Points(i)
                     If String.IsNullOrEmpty(p.Label) OrElse p.LabelForeColor.A = 0 OrElse p.YValues Is Nothing OrElse p.YValues.Length = 0 Then Continue For
                     Dim v As Double = p.YValues(0)
                     If Not Finite(v) OrElse v < yMin OrElse v > yMax Then Continue For
                     Using brush As New SolidBrush(p.LabelForeColor)
-                        g.DrawString(p.Label, Font, brush, toX(s.Points.IndexOf(p)) + 4, toY(v) - lineHeight)
+                        g.DrawString(p.Label, Font, brush, toX(i) + 4, toY(v) - lineHeight)
                     End Using
                 Next
             Next
