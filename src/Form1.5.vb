@@ -65,85 +65,90 @@ Partial Public Class Form1
             Next
         Next
 
-        For j As Integer = 1 To 3
-            ' Column 3 of ListView6 and of ListView7 give the first and last ListView1 rows of the
-            ' phase, 1-based and inclusive. A non-numeric cell throws outside any Try.
-            Dim setD_1 As Integer = ListView6.Items(j - 1).SubItems(3).Text
-            Dim setO_1 As Integer = ListView7.Items(j - 1).SubItems(3).Text
+        Try
+            For j As Integer = 1 To 3
+                ' Column 3 of ListView6 and of ListView7 give the first and last ListView1 rows of the
+                ' phase, 1-based and inclusive. A missing row or a non-numeric cell throws into the Catch,
+                ' and the phases before it keep their results.
+                Dim setD_1 As Integer = ListView6.Items(j - 1).SubItems(3).Text
+                Dim setO_1 As Integer = ListView7.Items(j - 1).SubItems(3).Text
 
-            For i As Integer = setD_1 To setO_1
-                If ListView3.Items(j - 1).SubItems(3).Text = "" Then
-                    ListView3.Items(j - 1).SubItems(3).Text = ListView1.Items(i - 1).SubItems(2).Text
-                    ListView8.Items(j - 1).SubItems(3).Text = ListView1.Items(i - 1).SubItems(3).Text
-                Else
-                    ' And evaluates both operands, so the CDec conversions run before the
-                    ' emptiness tests, and an empty cell throws here whatever those tests say. No
-                    ' Try wraps this loop, so the exception leaves the handler.
-                    If CDec(ListView1.Items(i - 1).SubItems(2).Text) > CDec(ListView3.Items(j - 1).SubItems(3).Text) And ListView1.Items(i - 1).SubItems(2).Text.ToString <> "" And ListView3.Items(j - 1).SubItems(3).Text <> "" Then
-                        ListView3.Items(j - 1).SubItems(3).Text = CDec(ListView1.Items(i - 1).SubItems(2).Text)
+                For i As Integer = setD_1 To setO_1
+                    If ListView3.Items(j - 1).SubItems(3).Text = "" Then
+                        ListView3.Items(j - 1).SubItems(3).Text = ListView1.Items(i - 1).SubItems(2).Text
+                        ListView8.Items(j - 1).SubItems(3).Text = ListView1.Items(i - 1).SubItems(3).Text
                     Else
-                        ListView3.Items(j - 1).SubItems(3).Text = CDec(ListView3.Items(j - 1).SubItems(3).Text)
+                        ' And evaluates both operands, so the CDec conversions run before the
+                        ' emptiness tests, and an empty cell throws here whatever those tests say, into
+                        ' the Catch that ends this loop.
+                        If CDec(ListView1.Items(i - 1).SubItems(2).Text) > CDec(ListView3.Items(j - 1).SubItems(3).Text) And ListView1.Items(i - 1).SubItems(2).Text.ToString <> "" And ListView3.Items(j - 1).SubItems(3).Text <> "" Then
+                            ListView3.Items(j - 1).SubItems(3).Text = CDec(ListView1.Items(i - 1).SubItems(2).Text)
+                        Else
+                            ListView3.Items(j - 1).SubItems(3).Text = CDec(ListView3.Items(j - 1).SubItems(3).Text)
+                        End If
+
+                        If CDec(ListView1.Items(i - 1).SubItems(3).Text.ToString) > CDec(ListView8.Items(j - 1).SubItems(3).Text) And ListView1.Items(i - 1).SubItems(3).Text.ToString <> "" And ListView8.Items(j - 1).SubItems(3).Text <> "" Then
+                            ListView8.Items(j - 1).SubItems(3).Text = CDec(ListView1.Items(i - 1).SubItems(3).Text.ToString)
+                        Else
+                            ListView8.Items(j - 1).SubItems(3).Text = CDec(ListView8.Items(j - 1).SubItems(3).Text)
+                        End If
+
                     End If
 
-                    If CDec(ListView1.Items(i - 1).SubItems(3).Text.ToString) > CDec(ListView8.Items(j - 1).SubItems(3).Text) And ListView1.Items(i - 1).SubItems(3).Text.ToString <> "" And ListView8.Items(j - 1).SubItems(3).Text <> "" Then
-                        ListView8.Items(j - 1).SubItems(3).Text = CDec(ListView1.Items(i - 1).SubItems(3).Text.ToString)
+                    ' Text = 0 compares as a number, so a cell reading 0 counts as unset, and the next
+                    ' sample replaces the minimum even when 0 was a real reading.
+                    If ListView3.Items(j - 1).SubItems(4).Text = 0 Then
+                        ListView3.Items(j - 1).SubItems(4).Text = ListView1.Items(i - 1).SubItems(2).Text
+                        ListView8.Items(j - 1).SubItems(4).Text = ListView1.Items(i - 1).SubItems(3).Text
                     Else
-                        ListView8.Items(j - 1).SubItems(3).Text = CDec(ListView8.Items(j - 1).SubItems(3).Text)
+                        If CDec(ListView1.Items(i - 1).SubItems(2).Text.ToString) < CDec(ListView3.Items(j - 1).SubItems(4).Text) And ListView1.Items(i - 1).SubItems(2).Text.ToString <> "" And ListView3.Items(j - 1).SubItems(4).Text <> "" Then
+                            ListView3.Items(j - 1).SubItems(4).Text = CDbl(ListView1.Items(i - 1).SubItems(2).Text.ToString)
+                        Else
+                            ListView3.Items(j - 1).SubItems(4).Text = CDbl(ListView3.Items(j - 1).SubItems(4).Text)
+                        End If
+
+                        If CDec(ListView1.Items(i - 1).SubItems(3).Text.ToString) < CDec(ListView8.Items(j - 1).SubItems(4).Text) And ListView1.Items(i - 1).SubItems(3).Text.ToString <> "" And ListView8.Items(j - 1).SubItems(4).Text <> "" Then
+                            ListView8.Items(j - 1).SubItems(4).Text = CDbl(ListView1.Items(i - 1).SubItems(3).Text.ToString)
+                        Else
+                            ListView8.Items(j - 1).SubItems(4).Text = CDbl(ListView8.Items(j - 1).SubItems(4).Text)
+                        End If
+                        ' Spread is the maximum minus the minimum, refreshed only on samples after the
+                        ' first.
+                        ListView8.Items(j - 1).SubItems(7).Text = CDbl(ListView8.Items(j - 1).SubItems(3).Text) - CDbl(ListView8.Items(j - 1).SubItems(4).Text)
+                        ListView3.Items(j - 1).SubItems(7).Text = CDbl(ListView3.Items(j - 1).SubItems(3).Text) - CDbl(ListView3.Items(j - 1).SubItems(4).Text)
                     End If
 
-                End If
+                    ' The phase average is a running halving, not a sum divided by a count. Starting
+                    ' from the padded 0, samples 10, 20 and 30 give 5, 12.5 and 21.25, so each new
+                    ' sample outweighs all earlier ones together.
+                    ListView3.Items(j - 1).SubItems(5).Text = CDbl((ListView1.Items(i - 1).SubItems(2).Text)) + CDbl(ListView3.Items(j - 1).SubItems(5).Text)
+                    ListView3.Items(j - 1).SubItems(5).Text = CDbl((ListView3.Items(j - 1).SubItems(5).Text) / 2)
 
-                ' Text = 0 compares as a number, so a cell reading 0 counts as unset, and the next
-                ' sample replaces the minimum even when 0 was a real reading.
-                If ListView3.Items(j - 1).SubItems(4).Text = 0 Then
-                    ListView3.Items(j - 1).SubItems(4).Text = ListView1.Items(i - 1).SubItems(2).Text
-                    ListView8.Items(j - 1).SubItems(4).Text = ListView1.Items(i - 1).SubItems(3).Text
-                Else
-                    If CDec(ListView1.Items(i - 1).SubItems(2).Text.ToString) < CDec(ListView3.Items(j - 1).SubItems(4).Text) And ListView1.Items(i - 1).SubItems(2).Text.ToString <> "" And ListView3.Items(j - 1).SubItems(4).Text <> "" Then
-                        ListView3.Items(j - 1).SubItems(4).Text = CDbl(ListView1.Items(i - 1).SubItems(2).Text.ToString)
-                    Else
-                        ListView3.Items(j - 1).SubItems(4).Text = CDbl(ListView3.Items(j - 1).SubItems(4).Text)
-                    End If
+                    ListView8.Items(j - 1).SubItems(5).Text = CDbl((ListView1.Items(i - 1).SubItems(3).Text)) + CDbl(ListView8.Items(j - 1).SubItems(5).Text)
+                    ListView8.Items(j - 1).SubItems(5).Text = CDbl((ListView8.Items(j - 1).SubItems(5).Text) / 2)
+                    ' The spread builds up as sqrt(prev² + (x − current average)² / N), so after the
+                    ' last sample it equals sqrt(Σ(x − avg)² / N). N is the end index minus the start
+                    ' index, which is one less than the inclusive sample count, and a zero span
+                    ' divides by zero.
+                    ListView3.Items(j - 1).SubItems(6).Text = CDbl(System.Math.Sqrt(System.Math.Pow((CDec(ListView1.Items(i - 1).SubItems(2).Text) - CDec(ListView3.Items(j - 1).SubItems(5).Text)), 2) / (CInt(ListView7.Items(j - 1).SubItems(3).Text) - CInt(ListView6.Items(j - 1).SubItems(3).Text)) + System.Math.Pow((ListView3.Items(j - 1).SubItems(6).Text), 2)))
+                    ListView8.Items(j - 1).SubItems(6).Text = CDbl(System.Math.Sqrt(System.Math.Pow((CDec(ListView1.Items(i - 1).SubItems(3).Text) - CDec(ListView8.Items(j - 1).SubItems(5).Text)), 2) / (CInt(ListView7.Items(j - 1).SubItems(3).Text) - CInt(ListView6.Items(j - 1).SubItems(3).Text)) + System.Math.Pow((ListView8.Items(j - 1).SubItems(6).Text), 2)))
+                    ' Offset of the phase average from the reference in ListView9, using column 2 for
+                    ' temperature and column 3 for flux.
+                    ListView3.Items(j - 1).SubItems(8).Text = CDbl(ListView3.Items(j - 1).SubItems(5).Text) - CDbl(ListView9.Items(j - 1).SubItems(2).Text)
+                    ListView8.Items(j - 1).SubItems(8).Text = CDbl(ListView8.Items(j - 1).SubItems(5).Text) - CDbl(ListView9.Items(j - 1).SubItems(3).Text)
+                    ' Standard error is the spread over the square root of the same span N, so 0.6
+                    ' over a span of 9 gives 0.2.
+                    ListView3.Items(j - 1).SubItems(9).Text = CDbl(ListView3.Items(j - 1).SubItems(6).Text) / System.Math.Sqrt(CInt(ListView7.Items(j - 1).SubItems(3).Text) - CInt(ListView6.Items(j - 1).SubItems(3).Text))
+                    ListView8.Items(j - 1).SubItems(9).Text = CDbl(ListView8.Items(j - 1).SubItems(6).Text) / System.Math.Sqrt(CInt(ListView7.Items(j - 1).SubItems(3).Text) - CInt(ListView6.Items(j - 1).SubItems(3).Text))
 
-                    If CDec(ListView1.Items(i - 1).SubItems(3).Text.ToString) < CDec(ListView8.Items(j - 1).SubItems(4).Text) And ListView1.Items(i - 1).SubItems(3).Text.ToString <> "" And ListView8.Items(j - 1).SubItems(4).Text <> "" Then
-                        ListView8.Items(j - 1).SubItems(4).Text = CDbl(ListView1.Items(i - 1).SubItems(3).Text.ToString)
-                    Else
-                        ListView8.Items(j - 1).SubItems(4).Text = CDbl(ListView8.Items(j - 1).SubItems(4).Text)
-                    End If
-                    ' Spread is the maximum minus the minimum, refreshed only on samples after the
-                    ' first.
-                    ListView8.Items(j - 1).SubItems(7).Text = CDbl(ListView8.Items(j - 1).SubItems(3).Text) - CDbl(ListView8.Items(j - 1).SubItems(4).Text)
-                    ListView3.Items(j - 1).SubItems(7).Text = CDbl(ListView3.Items(j - 1).SubItems(3).Text) - CDbl(ListView3.Items(j - 1).SubItems(4).Text)
-                End If
-
-                ' The phase average is a running halving, not a sum divided by a count. Starting
-                ' from the padded 0, samples 10, 20 and 30 give 5, 12.5 and 21.25, so each new
-                ' sample outweighs all earlier ones together.
-                ListView3.Items(j - 1).SubItems(5).Text = CDbl((ListView1.Items(i - 1).SubItems(2).Text)) + CDbl(ListView3.Items(j - 1).SubItems(5).Text)
-                ListView3.Items(j - 1).SubItems(5).Text = CDbl((ListView3.Items(j - 1).SubItems(5).Text) / 2)
-
-                ListView8.Items(j - 1).SubItems(5).Text = CDbl((ListView1.Items(i - 1).SubItems(3).Text)) + CDbl(ListView8.Items(j - 1).SubItems(5).Text)
-                ListView8.Items(j - 1).SubItems(5).Text = CDbl((ListView8.Items(j - 1).SubItems(5).Text) / 2)
-                ' The spread builds up as sqrt(prev² + (x − current average)² / N), so after the
-                ' last sample it equals sqrt(Σ(x − avg)² / N). N is the end index minus the start
-                ' index, which is one less than the inclusive sample count, and a zero span
-                ' divides by zero.
-                ListView3.Items(j - 1).SubItems(6).Text = CDbl(System.Math.Sqrt(System.Math.Pow((CDec(ListView1.Items(i - 1).SubItems(2).Text) - CDec(ListView3.Items(j - 1).SubItems(5).Text)), 2) / (CInt(ListView7.Items(j - 1).SubItems(3).Text) - CInt(ListView6.Items(j - 1).SubItems(3).Text)) + System.Math.Pow((ListView3.Items(j - 1).SubItems(6).Text), 2)))
-                ListView8.Items(j - 1).SubItems(6).Text = CDbl(System.Math.Sqrt(System.Math.Pow((CDec(ListView1.Items(i - 1).SubItems(3).Text) - CDec(ListView8.Items(j - 1).SubItems(5).Text)), 2) / (CInt(ListView7.Items(j - 1).SubItems(3).Text) - CInt(ListView6.Items(j - 1).SubItems(3).Text)) + System.Math.Pow((ListView8.Items(j - 1).SubItems(6).Text), 2)))
-                ' Offset of the phase average from the reference in ListView9, using column 2 for
-                ' temperature and column 3 for flux.
-                ListView3.Items(j - 1).SubItems(8).Text = CDbl(ListView3.Items(j - 1).SubItems(5).Text) - CDbl(ListView9.Items(j - 1).SubItems(2).Text)
-                ListView8.Items(j - 1).SubItems(8).Text = CDbl(ListView8.Items(j - 1).SubItems(5).Text) - CDbl(ListView9.Items(j - 1).SubItems(3).Text)
-                ' Standard error is the spread over the square root of the same span N, so 0.6
-                ' over a span of 9 gives 0.2.
-                ListView3.Items(j - 1).SubItems(9).Text = CDbl(ListView3.Items(j - 1).SubItems(6).Text) / System.Math.Sqrt(CInt(ListView7.Items(j - 1).SubItems(3).Text) - CInt(ListView6.Items(j - 1).SubItems(3).Text))
-                ListView8.Items(j - 1).SubItems(9).Text = CDbl(ListView8.Items(j - 1).SubItems(6).Text) / System.Math.Sqrt(CInt(ListView7.Items(j - 1).SubItems(3).Text) - CInt(ListView6.Items(j - 1).SubItems(3).Text))
-
-                ' Stamps the run number on every phase row.
-                ListView3.Items(j - 1).SubItems(10).Text = TextBox7.Text
-                ListView8.Items(j - 1).SubItems(10).Text = TextBox7.Text
+                    ' Stamps the run number on every phase row.
+                    ListView3.Items(j - 1).SubItems(10).Text = TextBox7.Text
+                    ListView8.Items(j - 1).SubItems(10).Text = TextBox7.Text
+                Next
             Next
-        Next
+        Catch ex As Exception
+
+        End Try
         Dim TempSum As Double = 0
         Dim TempMagSum As Double = 0
 

@@ -60,7 +60,8 @@ Public Class DatabaseTests
 
     ''' <summary>
     ''' Jobs 11 and 12: slave calibration needs a written configuration; started, it saves Config,
-    ''' empties Temperature and re-analyses the table on each Timer2 tick; Stop saves it again "OFF".
+    ''' empties Temperature and re-analyses the table on each Timer2 tick, empty or holding part of a
+    ''' cycle at first; Stop saves it again "OFF".
     ''' </summary>
     <Test>
     Public Sub SlaveCalibrationRunsOnTimer2AndStopSavesTheConfigurationOff()
@@ -74,17 +75,33 @@ Public Class DatabaseTests
         Ui.Click(form.Button17)
         Assert.That(Db.Count("Config"), [Is].EqualTo(10))
         Assert.That(Db.Count("Temperature"), [Is].EqualTo(0))
-        Assert.That(form.Timer2.Enabled, [Is].True)
-
-        Db.AddReadings(Db.Cycle)
         Ui.Pump(1300)
-        Assert.That(form.ListView1.Items.Count, [Is].EqualTo(Db.Cycle.Length))
+        Assert.That(form.Timer2.Enabled, [Is].True)
+        Assert.That(Ui.Errors, [Is].Empty)
+
+        Db.AddReadings(Db.Cycle.Take(7).ToArray())
+        Ui.Pump(1100)
+        Assert.That(form.ListView1.Items.Cast(Of ListViewItem).Select(Function(r) r.SubItems(6).Text).Distinct(), [Is].EqualTo({"Initial", "Denaturation", "Initial to Annealing"}))
+        Db.AddReadings(Db.Cycle.Skip(7).ToArray())
+        Ui.Pump(1100)
+        Assert.That(form.ListView1.Items(16).SubItems(6).Text, [Is].EqualTo("End Point"))
         Assert.That(form.DataGridView1.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow), [Is].EqualTo(Db.Cycle.Length))
+        Assert.That(Enumerable.Range(0, 3).Select(Function(r) form.ListView3.Items(r).SubItems(3).Text & " " & form.ListView8.Items(r).SubItems(3).Text),
+                    [Is].EqualTo({"95.5 350", "56 390", "73 420"}), "each phase's highest temperature and flux")
 
         Ui.Click(form.Button8)
         Assert.That(form.Timer2.Enabled, [Is].False)
         Assert.That(Db.Count("Config"), [Is].EqualTo(20))
         Assert.That(Db.Execute("SELECT GROUP_CONCAT(Codes) FROM Config WHERE Config = 'Status'"), [Is].EqualTo("ON,OFF"))
         Assert.That(Ui.Errors, [Is].Empty)
+    End Sub
+
+    ''' <summary>Job 15 on readings that hold no full cycle yet: the rows it has are labelled and the form runs on.</summary>
+    <Test>
+    Public Sub AnalyseOnAPartialCycleLabelsTheRowsItHas()
+        Db.AddReadings("25|300", "26|301", "94|340", "95|345")
+        Ui.Click(form.Button28)
+        Assert.That(form.ListView1.Items.Cast(Of ListViewItem).Select(Function(r) r.SubItems(6).Text), [Is].EqualTo({"Initial", "Initial", "Denaturation", "Denaturation"}))
+        Assert.That(form.Visible, [Is].True)
     End Sub
 End Class

@@ -33,9 +33,11 @@ Public Module Db
         Execute("TRUNCATE TABLE Config")
     End Sub
 
+    ''' <summary>Appends readings one second apart, numbered on from the rows already in Temperature.</summary>
     Public Sub AddReadings(ParamArray readings() As String)
-        For i As Integer = 0 To readings.Length - 1
-            Dim parts = readings(i).Split("|"c)
+        Dim first As Integer = Count("Temperature")
+        For i As Integer = first To first + readings.Length - 1
+            Dim parts = readings(i - first).Split("|"c)
             Execute("INSERT INTO Temperature VALUES (@p0, @p1, @p2, @p3)", i + 1, TimeSpan.FromSeconds(36000 + i).ToString(), parts(0), parts(1))
         Next
     End Sub
