@@ -16,10 +16,6 @@ Public Class AnalysisTests
         Assert.That(Ui.Errors, [Is].Empty)
     End Sub
 
-    Private Shared Function Cells(item As ListViewItem, first As Integer, count As Integer) As String()
-        Return item.SubItems.Cast(Of ListViewItem.ListViewSubItem).Skip(first).Take(count).Select(Function(s) s.Text).ToArray()
-    End Function
-
     Private Shared Function Numbers(item As ListViewItem, first As Integer, count As Integer) As Double()
         Return Cells(item, first, count).Select(Function(s) CDbl(s)).ToArray()
     End Function

@@ -8,7 +8,7 @@ Public Class DeviceTests
     End Sub
 
     Private Function Rows(list As ListView) As String()
-        Return list.Items.Cast(Of ListViewItem).Select(Function(i) String.Join(" ", i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Skip(2).Select(Function(s) s.Text))).ToArray()
+        Return list.Items.Cast(Of ListViewItem).Select(Function(i) String.Join(" ", Cells(i, 2, 99))).ToArray()
     End Function
 
     ''' <summary>Job 6: Scan Ports lists the device's port and selects the first port found.</summary>

@@ -14,4 +14,9 @@ Public MustInherit Class FormTest
     Public Sub CloseForm()
         Ui.CloseForm(form)
     End Sub
+
+    ''' <summary>The texts of count sub-items of a row, from index first.</summary>
+    Protected Shared Function Cells(item As ListViewItem, first As Integer, count As Integer) As String()
+        Return item.SubItems.Cast(Of ListViewItem.ListViewSubItem).Skip(first).Take(count).Select(Function(s) s.Text).ToArray()
+    End Function
 End Class
