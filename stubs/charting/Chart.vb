@@ -64,7 +64,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
             For Each s As Series In Me.Series
                 If s.ChartArea <> "" AndAlso s.ChartArea <> area.Name Then Continue For
                 shown.Add(s)
-                If s.Points.Count > names.Count Then names = s.Points.Select(Function(p) LabelOf(p)).ToList()
+                If s.Points.Count > names.Count Then names = s.Points.Select(Function(p) If(p.AxisLabel, "")).ToList()
                 For Each p As DataPoint In s.Points
                     For Each y As Double In If(p.YValues, New Double() {})
                         If Finite(y) Then low = Math.Min(low, y) : high = Math.Max(high, y)
@@ -173,10 +173,6 @@ Namespace System.Windows.Forms.DataVisualization.Charting
                 Next
             Next
         End Sub
-
-        Private Shared Function LabelOf(p As DataPoint) As String
-            Return If(p.AxisLabel, "")
-        End Function
 
         Private Shared Function Finite(v As Double) As Boolean
             Return Not Double.IsNaN(v) AndAlso Not Double.IsInfinity(v)
