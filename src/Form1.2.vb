@@ -162,8 +162,8 @@ Partial Public Class Form1
 
     Private Sub Button17_Click(sender As Object, e As EventArgs) Handles Button17.Click
 
-        ' Only "Slave Calibration" saves the configuration and starts Timer2. Every other mode
-        ' just starts Timer1 polling.
+        ' Only "Slave Calibration" saves the configuration and starts Timer2, and "Clear data" empties
+        ' the readings list. Every other mode just starts Timer1 polling.
         If ComboBox1.Text = "Slave Calibration" Then
             'calibration function
 
@@ -193,6 +193,10 @@ Partial Public Class Form1
                         Mysqlcon.Dispose()
                     End Try
 
+                    ' The connection above was disposed in Finally, so the inserts get a new one.
+                    Mysqlcon = New MySqlConnection
+                    Mysqlcon.ConnectionString = "server=" & My.Settings.Server & ";userid='" & TextBox6.Text & "';password='" _
+                       & TextBox2.Text & "';database='" & TextBox1.Text & "'"
                     Try
                         MessageBox.Show("Calibration is started")
                         ' Row 2, column 2 of the configuration list doubles as the run state:
@@ -248,16 +252,14 @@ Partial Public Class Form1
                         Mysqlcon.Dispose()
                     End Try
                 Else
-                    If ComboBox1.Text = "Clear data" Then
-                        ListView5.Items(2).SubItems(2).Text = "Clear"
-                        ListView1.Items.Clear()
-                    Else
-                        ListView5.Items(2).SubItems(2).Text = "OFF"
-                        MsgBox("Calibration Aborted")
-                    End If
+                    ListView5.Items(2).SubItems(2).Text = "OFF"
+                    MsgBox("Calibration Aborted")
                 End If
             End If
 
+        ElseIf ComboBox1.Text = "Clear data" Then
+            ListView5.Items(2).SubItems(2).Text = "Clear"
+            ListView1.Items.Clear()
         Else
             Timer1.Enabled = True
             Timer1.Interval = 1000

@@ -14,6 +14,14 @@ Partial Public Class Form1
     Private Sub Button28_Click(sender As Object, e As EventArgs) Handles Button28.Click
 
         ListView1.Items.Clear()
+        ' The phase rows keep only their names, so each analysis appends its stage readings to empty rows.
+        For Each list As ListView In {ListView6, ListView7}
+            For Each row As ListViewItem In list.Items
+                While row.SubItems.Count > 1
+                    row.SubItems.RemoveAt(1)
+                End While
+            Next
+        Next
         ' The open connection is reused across clicks. Changed credentials or database names take
         ' effect only after it is closed.
         If sconnection.State = ConnectionState.Closed Then
@@ -23,7 +31,12 @@ Partial Public Class Form1
             csb.Password = TextBox2.Text
             csb.Database = TextBox1.Text
             sconnection.ConnectionString = csb.ConnectionString
-            sconnection.Open()
+            Try
+                sconnection.Open()
+            Catch ex As MySqlException
+                MessageBox.Show(ex.Message)
+                Exit Sub
+            End Try
         End If
         Dim query As String
         Dim da As New MySqlDataAdapter
@@ -48,9 +61,11 @@ Partial Public Class Form1
 
         For i = 0 To dtM.Rows.Count - 1
 
-            ' All four range bounds are exclusive, so a reading exactly on a limit is dropped.
-            If (dtM.Rows(i).Item("Temperature") > CDbl(TextBox36.Text)) And (dtM.Rows(i).Item("Temperature") < CDbl(TextBox37.Text)) And (Not (dtM.Rows(i).Item("Temperature") = "")) And _
-        (CDbl(dtM.Rows(i).Item("Magnetization")) > CDbl(TextBox43.Text)) And (CDbl(dtM.Rows(i).Item("Magnetization")) < CDbl(TextBox44.Text)) And ((Not (dtM.Rows(i).Item("Magnetization") = ""))) Then
+            ' All four range bounds are exclusive, so a reading exactly on a limit is dropped. A blank
+            ' or null reading is tested first and skips the row before any conversion.
+            If (Not (Trim(dtM.Rows(i).Item("Temperature") & "") = "")) AndAlso ((Not (Trim(dtM.Rows(i).Item("Magnetization") & "") = ""))) AndAlso _
+        (dtM.Rows(i).Item("Temperature") > CDbl(TextBox36.Text)) AndAlso (dtM.Rows(i).Item("Temperature") < CDbl(TextBox37.Text)) AndAlso _
+        (CDbl(dtM.Rows(i).Item("Magnetization")) > CDbl(TextBox43.Text)) AndAlso (CDbl(dtM.Rows(i).Item("Magnetization")) < CDbl(TextBox44.Text)) Then
                 ' j counts only kept rows, so the number in column 0 is the position in the
                 ' filtered list, not in the table.
                 j = j + 1
@@ -178,12 +193,12 @@ Partial Public Class Form1
     ''' message box.
     ''' </summary>
     Private Sub Button29_Click(sender As Object, e As EventArgs) Handles Button29.Click
-        Dim excelApp = CreateObject("Excel.Application")
         Dim ObjectBook, ObjectSheet As Object
         Dim i, j As Integer
 
 
         Try
+            Dim excelApp = CreateObject("Excel.Application")
             ObjectBook = excelApp.Workbooks.Add
             ObjectSheet = ObjectBook.activesheet
 

@@ -38,7 +38,7 @@ Partial Public Class Form1
             Chart2.ChartAreas("ChartArea1").AxisY.ScrollBar.Enabled = True
             ' The value must be strictly between TextBox36 and TextBox37. With limits 10 and 20, a
             ' reading of exactly 20 is left off the chart.
-            If ListView1.Items(i - 1).SubItems(2).Text.ToString <> "" And ListView1.Items(i - 1).SubItems(2).Text.ToString <> " " And CDbl(ListView1.Items(i - 1).SubItems(2).Text.ToString) > CDec(TextBox36.Text) And CDbl(ListView1.Items(i - 1).SubItems(2).Text.ToString) < CDec(TextBox37.Text) Then
+            If ListView1.Items(i - 1).SubItems(2).Text.ToString <> "" AndAlso ListView1.Items(i - 1).SubItems(2).Text.ToString <> " " AndAlso CDbl(ListView1.Items(i - 1).SubItems(2).Text.ToString) > CDec(TextBox36.Text) AndAlso CDbl(ListView1.Items(i - 1).SubItems(2).Text.ToString) < CDec(TextBox37.Text) Then
 
                 Chart1.Series(0).Points.AddXY(ListView1.Items(i - 1).SubItems(1).Text.ToString, CDbl(ListView1.Items(i - 1).SubItems(2).Text.ToString))
                 ' The Y axis range comes from TextBox17 and TextBox18, separate from the filter
@@ -53,7 +53,7 @@ Partial Public Class Form1
             End If
             ' Column 3 must be strictly between TextBox43 and TextBox44. Its Y axis range comes
             ' from TextBox50 and TextBox51.
-            If ListView1.Items(i - 1).SubItems(3).Text.ToString <> "" And ListView1.Items(i - 1).SubItems(3).Text.ToString <> "" And CDbl(ListView1.Items(i - 1).SubItems(3).Text.ToString) > CDec(TextBox43.Text) And CDbl(ListView1.Items(i - 1).SubItems(3).Text.ToString) < CDec(TextBox44.Text) Then
+            If ListView1.Items(i - 1).SubItems(3).Text.ToString <> "" AndAlso ListView1.Items(i - 1).SubItems(3).Text.ToString <> " " AndAlso CDbl(ListView1.Items(i - 1).SubItems(3).Text.ToString) > CDec(TextBox43.Text) AndAlso CDbl(ListView1.Items(i - 1).SubItems(3).Text.ToString) < CDec(TextBox44.Text) Then
                 Chart2.Series(0).Points.AddXY(ListView1.Items(i - 1).SubItems(1).Text.ToString, CDbl(ListView1.Items(i - 1).SubItems(3).Text.ToString))
                 Chart2.ChartAreas("ChartArea1").AxisY.Minimum = CDec(TextBox50.Text)
                 Chart2.ChartAreas("ChartArea1").AxisY.Maximum = CDec(TextBox51.Text)
@@ -61,7 +61,7 @@ Partial Public Class Form1
                 Chart2.ChartAreas("ChartArea1").AxisX.Minimum = Double.NaN
             End If
 
-            If ListView1.Items(i - 1).SubItems(3).Text.ToString <> "" And ListView1.Items(i - 1).SubItems(3).Text.ToString <> " " And CDbl(ListView1.Items(i - 1).SubItems(2).Text.ToString) > CDec(TextBox36.Text) And CDbl(ListView1.Items(i - 1).SubItems(2).Text.ToString) < CDec(TextBox37.Text) And CDbl(ListView1.Items(i - 1).SubItems(3).Text.ToString) > CDec(TextBox43.Text) And CDbl(ListView1.Items(i - 1).SubItems(3).Text.ToString) < CDec(TextBox44.Text) Then
+            If ListView1.Items(i - 1).SubItems(3).Text.ToString <> "" AndAlso ListView1.Items(i - 1).SubItems(3).Text.ToString <> " " AndAlso ListView1.Items(i - 1).SubItems(2).Text.ToString <> "" AndAlso ListView1.Items(i - 1).SubItems(2).Text.ToString <> " " AndAlso CDbl(ListView1.Items(i - 1).SubItems(2).Text.ToString) > CDec(TextBox36.Text) AndAlso CDbl(ListView1.Items(i - 1).SubItems(2).Text.ToString) < CDec(TextBox37.Text) AndAlso CDbl(ListView1.Items(i - 1).SubItems(3).Text.ToString) > CDec(TextBox43.Text) AndAlso CDbl(ListView1.Items(i - 1).SubItems(3).Text.ToString) < CDec(TextBox44.Text) Then
 
             End If
 

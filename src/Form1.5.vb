@@ -19,8 +19,6 @@ Partial Public Class Form1
                 Chart4.Series(i).Points.Clear()
                 Chart3.Series(i).Points.Clear()
             Next
-            ListView10.Items.Clear()
-            ListView11.Items.Clear()
 
             For i = 1 To ListView6.Items.Count
                 Dim hr1, min1, sec1 As String
@@ -57,7 +55,7 @@ Partial Public Class Form1
 
         ' Pads every phase row with 0 cells, one per ListView3 column, so the fixed indexes 3 to 10
         ' written below and read by the run tables exist. The padded 0 is also the starting value
-        ' of the running average and the spread.
+        ' of the spread.
         For j As Integer = 1 To ListView3.Items.Count
             For i As Integer = 1 To ListView3.Columns.Count
                 ListView3.Items(j - 1).SubItems.Add(0)
@@ -118,14 +116,14 @@ Partial Public Class Form1
                         ListView3.Items(j - 1).SubItems(7).Text = CDbl(ListView3.Items(j - 1).SubItems(3).Text) - CDbl(ListView3.Items(j - 1).SubItems(4).Text)
                     End If
 
-                    ' The phase average is a running halving, not a sum divided by a count. Starting
-                    ' from the padded 0, samples 10, 20 and 30 give 5, 12.5 and 21.25, so each new
-                    ' sample outweighs all earlier ones together.
-                    ListView3.Items(j - 1).SubItems(5).Text = CDbl((ListView1.Items(i - 1).SubItems(2).Text)) + CDbl(ListView3.Items(j - 1).SubItems(5).Text)
-                    ListView3.Items(j - 1).SubItems(5).Text = CDbl((ListView3.Items(j - 1).SubItems(5).Text) / 2)
+                    ' The phase average is the mean of the samples so far: the average of the i - setD_1
+                    ' earlier samples times their count, plus this sample, over i - setD_1 + 1. Samples
+                    ' 10, 20 and 30 give 10, 15 and 20.
+                    ListView3.Items(j - 1).SubItems(5).Text = CDbl((ListView1.Items(i - 1).SubItems(2).Text)) + CDbl(ListView3.Items(j - 1).SubItems(5).Text) * (i - setD_1)
+                    ListView3.Items(j - 1).SubItems(5).Text = CDbl((ListView3.Items(j - 1).SubItems(5).Text) / (i - setD_1 + 1))
 
-                    ListView8.Items(j - 1).SubItems(5).Text = CDbl((ListView1.Items(i - 1).SubItems(3).Text)) + CDbl(ListView8.Items(j - 1).SubItems(5).Text)
-                    ListView8.Items(j - 1).SubItems(5).Text = CDbl((ListView8.Items(j - 1).SubItems(5).Text) / 2)
+                    ListView8.Items(j - 1).SubItems(5).Text = CDbl((ListView1.Items(i - 1).SubItems(3).Text)) + CDbl(ListView8.Items(j - 1).SubItems(5).Text) * (i - setD_1)
+                    ListView8.Items(j - 1).SubItems(5).Text = CDbl((ListView8.Items(j - 1).SubItems(5).Text) / (i - setD_1 + 1))
                     ' The spread builds up as sqrt(prev² + (x − current average)² / N), so after the
                     ' last sample it equals sqrt(Σ(x − avg)² / N). N is the end index minus the start
                     ' index, which is one less than the inclusive sample count, and a zero span
@@ -153,9 +151,8 @@ Partial Public Class Form1
         Dim TempMagSum As Double = 0
 
         Try
-            ' After the Clear at the start, this Add makes row 0. CInt(TextBox7.Text) - 1 reaches
-            ' that row only when TextBox7 holds 1; any other value throws into the Catch and
-            ' leaves the row holding just its label.
+            ' The run tables keep the earlier runs, so this Add makes the row of run TextBox7 and
+            ' CInt(TextBox7.Text) - 1 reaches it.
             ListView10.Items.Add(TextBox7.Text)
 
             For i As Integer = 0 To ListView3.Items.Count - 1
@@ -193,9 +190,8 @@ Partial Public Class Form1
             Dim TempSum1, Templess1, Temppg1 As Double
             Dim TempSum2, Templess2, Temppg2 As Double
 
-            ' Seeding from row 0 and then folding row 0 in again leaves the seed as it is on the
-            ' first pass, since (a + a) / 2 = a. Runs 20, 30 give 25, and runs 20, 30, 40 give
-            ' 32.5.
+            ' Each pass folds run i into the mean of the runs before it, weighted by their count, so
+            ' the seed from row 0 drops out on the first pass. Runs 20, 30, 40 give 30.
             TempSum1 = ListView10.Items(0).SubItems(1).Text
             TempSum2 = ListView11.Items(0).SubItems(1).Text
 
@@ -206,14 +202,14 @@ Partial Public Class Form1
             Temppg2 = ListView11.Items(0).SubItems(3).Text
 
             For i As Integer = 0 To ListView10.Items.Count - 1
-                TempSum1 = ((ListView10.Items(i).SubItems(1).Text) + TempSum1) / 2
-                TempSum2 = ((ListView11.Items(i).SubItems(1).Text) + TempSum2) / 2
+                TempSum1 = ((ListView10.Items(i).SubItems(1).Text) + TempSum1 * i) / (i + 1)
+                TempSum2 = ((ListView11.Items(i).SubItems(1).Text) + TempSum2 * i) / (i + 1)
 
-                Templess1 = ((ListView10.Items(i).SubItems(2).Text) + Templess1) / 2
-                Templess2 = ((ListView11.Items(i).SubItems(2).Text) + Templess2) / 2
+                Templess1 = ((ListView10.Items(i).SubItems(2).Text) + Templess1 * i) / (i + 1)
+                Templess2 = ((ListView11.Items(i).SubItems(2).Text) + Templess2 * i) / (i + 1)
 
-                Temppg1 = ((ListView10.Items(i).SubItems(3).Text) + Temppg1) / 2
-                Temppg2 = ((ListView11.Items(i).SubItems(3).Text) + Temppg2) / 2
+                Temppg1 = ((ListView10.Items(i).SubItems(3).Text) + Temppg1 * i) / (i + 1)
+                Temppg2 = ((ListView11.Items(i).SubItems(3).Text) + Temppg2 * i) / (i + 1)
             Next
             ListView12.Items(0).SubItems(2).Text = TempSum1
             ListView12.Items(0).SubItems(3).Text = TempSum2
@@ -225,7 +221,8 @@ Partial Public Class Form1
             ListView12.Items(2).SubItems(3).Text = Temppg2
 
             For i As Integer = 0 To 3
-
+                TempValue = 0
+                TempValue2 = 0
                 For j As Integer = 0 To ListView10.Items.Count - 1
 
                     ' Uses the same root-of-summed-squares form as the per-phase spread, with the
@@ -288,8 +285,8 @@ Partial Public Class Form1
                         Chart4.Series(j).SmartLabelStyle.MinMovingDistance = 25
 
                         ' Each point carries three Y values: the reading, then the reading plus
-                        ' and minus the column 6 value from ListView12.
-                        Chart4.Series(j).Points.AddXY(ListView10.Items(i - 1).SubItems(0).Text.ToString, CDbl(ListView10.Items(i - 1).SubItems(j + 1).Text.ToString), CDbl(ListView10.Items(i - 1).SubItems(j + 1).Text.ToString) + CDbl(ListView12.Items(i - 1).SubItems(6).Text.ToString), CDbl(ListView10.Items(i - 1).SubItems(j + 1).Text.ToString) - CDbl(ListView12.Items(i - 1).SubItems(6).Text.ToString))
+                        ' and minus the phase's temperature standard error, column 6 of ListView12.
+                        Chart4.Series(j).Points.AddXY(ListView10.Items(i - 1).SubItems(0).Text.ToString, CDbl(ListView10.Items(i - 1).SubItems(j + 1).Text.ToString), CDbl(ListView10.Items(i - 1).SubItems(j + 1).Text.ToString) + CDbl(ListView12.Items(j).SubItems(6).Text.ToString), CDbl(ListView10.Items(i - 1).SubItems(j + 1).Text.ToString) - CDbl(ListView12.Items(j).SubItems(6).Text.ToString))
                         Chart4.ChartAreas("ChartArea1").AxisY.Title = "Temperature(" & Chr(176) & "C)"
                         Chart4.ChartAreas("ChartArea1").AxisY.Maximum = TextBox18.Text
                         ' NaN hands the X axis back to automatic scaling, while the Y bounds come
@@ -329,7 +326,7 @@ Partial Public Class Form1
                     For i As Integer = 1 To ListView11.Items.Count
                         Chart3.Series(j).SmartLabelStyle.MinMovingDistance = 25
 
-                        Chart3.Series(j).Points.AddXY(ListView11.Items(i - 1).SubItems(0).Text.ToString, CDbl(ListView11.Items(i - 1).SubItems(j + 1).Text.ToString), CDbl(ListView11.Items(i - 1).SubItems(j + 1).Text.ToString) + CDbl(ListView12.Items(i - 1).SubItems(6).Text.ToString), CDbl(ListView11.Items(i - 1).SubItems(j + 1).Text.ToString) - CDbl(ListView12.Items(i - 1).SubItems(6).Text.ToString))
+                        Chart3.Series(j).Points.AddXY(ListView11.Items(i - 1).SubItems(0).Text.ToString, CDbl(ListView11.Items(i - 1).SubItems(j + 1).Text.ToString), CDbl(ListView11.Items(i - 1).SubItems(j + 1).Text.ToString) + CDbl(ListView12.Items(j).SubItems(7).Text.ToString), CDbl(ListView11.Items(i - 1).SubItems(j + 1).Text.ToString) - CDbl(ListView12.Items(j).SubItems(7).Text.ToString))
                         Chart3.ChartAreas("ChartArea1").AxisY.Maximum = TextBox54.Text
                         Chart3.ChartAreas("ChartArea1").AxisX.Minimum = Double.NaN
                         Chart3.ChartAreas("ChartArea1").AxisX.Maximum = Double.NaN

@@ -66,7 +66,7 @@ Partial Public Class Form1
                     Next l
                 Next k
 
-                'calculate mean
+                'calculate mean: each pass folds run j into the mean of the j runs before it
                 Dim mean1 As Double
                 Dim mean2 As Double
                 Dim mean3 As Double
@@ -82,12 +82,12 @@ Partial Public Class Form1
                 mean6 = ListView10.Items(0).SubItems(3).Text
                 mean7 = ListView11.Items(0).SubItems(3).Text
                 For j = 0 To (ListView10.Items.Count - 1)
-                    mean1 = (ListView10.Items(j).SubItems(1).Text + mean1) / (2)
-                    mean2 = (ListView11.Items(j).SubItems(1).Text + mean2) / (2)
-                    mean3 = (ListView10.Items(j).SubItems(2).Text + mean3) / (2)
-                    mean4 = (ListView11.Items(j).SubItems(2).Text + mean4) / (2)
-                    mean6 = (ListView10.Items(j).SubItems(3).Text + mean6) / (2)
-                    mean7 = (ListView11.Items(j).SubItems(3).Text + mean7) / (2)
+                    mean1 = (ListView10.Items(j).SubItems(1).Text + mean1 * j) / (j + 1)
+                    mean2 = (ListView11.Items(j).SubItems(1).Text + mean2 * j) / (j + 1)
+                    mean3 = (ListView10.Items(j).SubItems(2).Text + mean3 * j) / (j + 1)
+                    mean4 = (ListView11.Items(j).SubItems(2).Text + mean4 * j) / (j + 1)
+                    mean6 = (ListView10.Items(j).SubItems(3).Text + mean6 * j) / (j + 1)
+                    mean7 = (ListView11.Items(j).SubItems(3).Text + mean7 * j) / (j + 1)
                 Next
                 ListView12.Items(0).SubItems(2).Text = mean1
                 ListView12.Items(0).SubItems(3).Text = mean2
@@ -142,13 +142,18 @@ Partial Public Class Form1
             'chart4
             Try
 
+                ' Every run is drawn again below, so the points of the earlier click go first.
+                For i = 0 To 7
+                    Chart4.Series(i).Points.Clear()
+                    Chart3.Series(i).Points.Clear()
+                Next
                 For i = 0 To Q   'define no. of series
                     For j = 1 To ListView10.Items.Count
                         Me.Chart4.Series(i).SmartLabelStyle.MinMovingDistance = 25
-                        ' AddXY passes three Y values: the reading, the reading plus the stored
+                        ' AddXY passes three Y values: the reading, the reading plus the phase's
                         ' standard error, and the reading minus it. This is the centre, upper and
                         ' lower layout of an error-bar point.
-                        Me.Chart4.Series(i).Points.AddXY(ListView10.Items(j - 1).SubItems(0).Text.ToString, CDbl(ListView10.Items(j - 1).SubItems(i + 1).Text.ToString), CDbl(ListView10.Items(j - 1).SubItems(i + 1).Text.ToString) + CDbl(ListView12.Items(j - 1).SubItems(6).Text.ToString), ListView10.Items(j - 1).SubItems(i + 1).Text.ToString - ListView12.Items(j - 1).SubItems(6).Text.ToString)
+                        Me.Chart4.Series(i).Points.AddXY(ListView10.Items(j - 1).SubItems(0).Text.ToString, CDbl(ListView10.Items(j - 1).SubItems(i + 1).Text.ToString), CDbl(ListView10.Items(j - 1).SubItems(i + 1).Text.ToString) + CDbl(ListView12.Items(i).SubItems(6).Text.ToString), ListView10.Items(j - 1).SubItems(i + 1).Text.ToString - ListView12.Items(i).SubItems(6).Text.ToString)
                         Chart4.ChartAreas("ChartArea1").AxisY.Title = "Temperature(" & Chr(176) & "C)"
                         ' The Y limits come from TextBox18 and TextBox17. Non-numeric text throws,
                         ' and the catch ends all plotting for this click.
@@ -182,7 +187,7 @@ Partial Public Class Form1
                 For i = 0 To Q   'define no. of series
                     For j = 1 To ListView11.Items.Count
                         Me.Chart3.Series(i).SmartLabelStyle.MinMovingDistance = 25
-                        Me.Chart3.Series(i).Points.AddXY(ListView11.Items(j - 1).SubItems(0).Text.ToString, CDbl(ListView11.Items(j - 1).SubItems(i + 1).Text.ToString), CDbl(ListView11.Items(j - 1).SubItems(i + 1).Text.ToString) + CDbl(ListView12.Items(j - 1).SubItems(6).Text.ToString), ListView11.Items(j - 1).SubItems(i + 1).Text.ToString - ListView12.Items(j - 1).SubItems(6).Text.ToString)
+                        Me.Chart3.Series(i).Points.AddXY(ListView11.Items(j - 1).SubItems(0).Text.ToString, CDbl(ListView11.Items(j - 1).SubItems(i + 1).Text.ToString), CDbl(ListView11.Items(j - 1).SubItems(i + 1).Text.ToString) + CDbl(ListView12.Items(i).SubItems(7).Text.ToString), ListView11.Items(j - 1).SubItems(i + 1).Text.ToString - ListView12.Items(i).SubItems(7).Text.ToString)
                         Chart3.ChartAreas("ChartArea1").AxisY.Maximum = TextBox51.Text
                         Chart3.ChartAreas("ChartArea1").AxisX.Minimum = System.Double.NaN
                         Chart3.ChartAreas("ChartArea1").AxisX.Maximum = System.Double.NaN

@@ -13,10 +13,10 @@ Partial Public Class Form1
     Private Sub Button40_Click(sender As Object, e As EventArgs) Handles Button40.Click
         Dim appxls As Object
         Dim wbxls As Object
-        appxls = CreateObject("Excel.Application")
         Dim wsxls As Object
         Dim i, j As Integer
         Try
+            appxls = CreateObject("Excel.Application")
             wbxls = appxls.Workbooks.Add() ' Workbooks 对象
             wsxls = wbxls.activesheet ' Worksheet
             For i = 0 To ListView3.Columns.Count - 1

@@ -39,9 +39,9 @@ Partial Public Class Form1
                     For x = 1 To ListView10.Items.Count
                         Chart4.Series(column).SmartLabelStyle.MinMovingDistance = 25
                         ' Three Y values per point: the reading, reading plus and reading minus
-                        ' column 6 of ListView12. The summary row used has the reading's own
-                        ' index, so ListView12 needs at least as many rows as ListView10.
-                        Chart4.Series(column).Points.AddXY(ListView10.Items((x) - 1).SubItems(0).Text.ToString, CDbl(ListView10.Items(x - 1).SubItems((column) + 1).Text.ToString), CDbl(ListView10.Items(x - 1).SubItems((column) + 1).Text.ToString) + CDbl(ListView12.Items(x - 1).SubItems((6)).Text.ToString), CDbl(ListView10.Items(x - 1).SubItems((column) + 1).Text.ToString) - CDbl(ListView12.Items(x - 1).SubItems((6)).Text.ToString))
+                        ' column 6 of ListView12, the temperature standard error of the phase's
+                        ' summary row; the flux chart below takes column 7.
+                        Chart4.Series(column).Points.AddXY(ListView10.Items((x) - 1).SubItems(0).Text.ToString, CDbl(ListView10.Items(x - 1).SubItems((column) + 1).Text.ToString), CDbl(ListView10.Items(x - 1).SubItems((column) + 1).Text.ToString) + CDbl(ListView12.Items(column).SubItems((6)).Text.ToString), CDbl(ListView10.Items(x - 1).SubItems((column) + 1).Text.ToString) - CDbl(ListView12.Items(column).SubItems((6)).Text.ToString))
                         Chart4.ChartAreas("ChartArea1").AxisY.Title = "Temperature" & "(" & Chr(176) & "C)"
                         ' The axis limits come from the text boxes by implicit conversion; NaN on
                         ' the X axis leaves it to automatic scaling.
@@ -78,7 +78,7 @@ Partial Public Class Form1
             For column = 0 To n1
                     For x = 1 To ListView11.Items.Count
                         Chart3.Series(column).SmartLabelStyle.MinMovingDistance = 25
-                        Chart3.Series(column).Points.AddXY(ListView11.Items((x) - 1).SubItems(0).Text.ToString, CDbl(ListView11.Items(x - 1).SubItems((column) + 1).Text.ToString), CDbl(ListView11.Items(x - 1).SubItems((column) + 1).Text.ToString) + CDbl(ListView12.Items(x - 1).SubItems((6)).Text.ToString), CDbl(ListView11.Items(x - 1).SubItems((column) + 1).Text.ToString) - CDbl(ListView12.Items(x - 1).SubItems((6)).Text.ToString))
+                        Chart3.Series(column).Points.AddXY(ListView11.Items((x) - 1).SubItems(0).Text.ToString, CDbl(ListView11.Items(x - 1).SubItems((column) + 1).Text.ToString), CDbl(ListView11.Items(x - 1).SubItems((column) + 1).Text.ToString) + CDbl(ListView12.Items(column).SubItems((7)).Text.ToString), CDbl(ListView11.Items(x - 1).SubItems((column) + 1).Text.ToString) - CDbl(ListView12.Items(column).SubItems((7)).Text.ToString))
 
                         Chart3.ChartAreas("ChartArea1").AxisY.Maximum = TextBox54.Text
                         Chart3.ChartAreas("ChartArea1").AxisX.Minimum = Double.NaN
@@ -168,14 +168,14 @@ Partial Public Class Form1
 
             For coloum = 0 To ListView10.Items.Count - 1
 
-                ' String + Double adds numerically. Each pass halves the running value with the
-                ' next reading: readings 10 and 20 give 10, then 15.
-                a = (ListView10.Items(coloum).SubItems((1)).Text + a) / 2
-                b = (ListView11.Items(coloum).SubItems((1)).Text + b) / 2
-                c = (ListView10.Items(coloum).SubItems((2)).Text + c) / 2
-                d = (ListView11.Items(coloum).SubItems((2)).Text + d) / 2
-                stdsxyz = (ListView10.Items(coloum).SubItems((3)).Text + stdsxyz) / 2
-                stdsyxz = (ListView11.Items(coloum).SubItems((3)).Text + stdsyxz) / 2
+                ' String + Double adds numerically. Each pass folds the next reading into the mean
+                ' of the coloum readings before it: readings 10, 20 and 30 give 10, 15, then 20.
+                a = (ListView10.Items(coloum).SubItems((1)).Text + a * coloum) / (coloum + 1)
+                b = (ListView11.Items(coloum).SubItems((1)).Text + b * coloum) / (coloum + 1)
+                c = (ListView10.Items(coloum).SubItems((2)).Text + c * coloum) / (coloum + 1)
+                d = (ListView11.Items(coloum).SubItems((2)).Text + d * coloum) / (coloum + 1)
+                stdsxyz = (ListView10.Items(coloum).SubItems((3)).Text + stdsxyz * coloum) / (coloum + 1)
+                stdsyxz = (ListView11.Items(coloum).SubItems((3)).Text + stdsyxz * coloum) / (coloum + 1)
 
 
 

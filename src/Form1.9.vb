@@ -39,7 +39,7 @@ Partial Public Class Form1
             Chart2.ChartAreas("ChartArea1").AxisY.ScrollBar.IsPositionedInside = True
             Chart2.ChartAreas("ChartArea1").AxisY.ScrollBar.Enabled = True
 
-            If (ListView1.Items(i - 1).SubItems(2).Text.ToString <> "") AndAlso (ListView1.Items(i - 1).SubItems(2).Text.ToString <> " ") AndAlso CDbl(ListView1.Items(i - 1).SubItems(2).Text.ToString) > CDec(TextBox36.Text) And CDbl(ListView1.Items(i - 1).SubItems(2).Text.ToString) < CDec(TextBox37.Text) Then
+            If (ListView1.Items(i - 1).SubItems(2).Text.ToString <> "") AndAlso (ListView1.Items(i - 1).SubItems(2).Text.ToString <> " ") AndAlso CDbl(ListView1.Items(i - 1).SubItems(2).Text.ToString) > CDec(TextBox36.Text) AndAlso CDbl(ListView1.Items(i - 1).SubItems(2).Text.ToString) < CDec(TextBox37.Text) Then
                 ' Column 1 text is passed as the X value, so it labels the point.
                 Chart1.Series(0).Points.AddXY(ListView1.Items(i - 1).SubItems(1).Text.ToString, CDbl(ListView1.Items(i - 1).SubItems(2).Text.ToString))
 
@@ -54,7 +54,7 @@ Partial Public Class Form1
                 Chart1.ChartAreas("ChartArea1").AxisX.Minimum = (Double.NaN)
             End If
 
-            If (ListView1.Items(i - 1).SubItems(3).Text.ToString <> "") AndAlso (ListView1.Items(i - 1).SubItems(3).Text.ToString <> " ") AndAlso CDbl(ListView1.Items(i - 1).SubItems(3).Text.ToString) > CDec(TextBox43.Text) And CDbl(ListView1.Items(i - 1).SubItems(3).Text.ToString) < CDec(TextBox44.Text) Then
+            If (ListView1.Items(i - 1).SubItems(3).Text.ToString <> "") AndAlso (ListView1.Items(i - 1).SubItems(3).Text.ToString <> " ") AndAlso CDbl(ListView1.Items(i - 1).SubItems(3).Text.ToString) > CDec(TextBox43.Text) AndAlso CDbl(ListView1.Items(i - 1).SubItems(3).Text.ToString) < CDec(TextBox44.Text) Then
                 Chart2.Series(0).Points.AddXY(ListView1.Items(i - 1).SubItems(1).Text.ToString, CDbl(ListView1.Items(i - 1).SubItems(3).Text.ToString))
 
                 ' Chart2 takes its Y range from TextBox50 and TextBox51 in the same way.
@@ -65,7 +65,7 @@ Partial Public Class Form1
                 Chart2.ChartAreas("ChartArea1").AxisX.Minimum = (Double.NaN)
             End If
 
-            If (ListView1.Items(i - 1).SubItems(3).Text.ToString <> "") AndAlso (ListView1.Items(i - 1).SubItems(3).Text.ToString <> " ") AndAlso (ListView1.Items(i - 1).SubItems(2).Text.ToString <> "") AndAlso (ListView1.Items(i - 1).SubItems(2).Text.ToString <> " ") AndAlso CDbl(ListView1.Items(i - 1).SubItems(2).Text.ToString) > CDec(TextBox36.Text) And CDbl(ListView1.Items(i - 1).SubItems(2).Text.ToString) < CDec(TextBox37.Text) And CDbl(ListView1.Items(i - 1).SubItems(3).Text.ToString) > CDec(TextBox43.Text) And CDbl(ListView1.Items(i - 1).SubItems(3).Text.ToString) < CDec(TextBox44.Text) Then
+            If (ListView1.Items(i - 1).SubItems(3).Text.ToString <> "") AndAlso (ListView1.Items(i - 1).SubItems(3).Text.ToString <> " ") AndAlso (ListView1.Items(i - 1).SubItems(2).Text.ToString <> "") AndAlso (ListView1.Items(i - 1).SubItems(2).Text.ToString <> " ") AndAlso CDbl(ListView1.Items(i - 1).SubItems(2).Text.ToString) > CDec(TextBox36.Text) AndAlso CDbl(ListView1.Items(i - 1).SubItems(2).Text.ToString) < CDec(TextBox37.Text) AndAlso CDbl(ListView1.Items(i - 1).SubItems(3).Text.ToString) > CDec(TextBox43.Text) AndAlso CDbl(ListView1.Items(i - 1).SubItems(3).Text.ToString) < CDec(TextBox44.Text) Then
 
             End If
         Next
@@ -128,11 +128,11 @@ Partial Public Class Form1
         Mysqlcon = New MySqlConnection
         Mysqlcon.ConnectionString = "server=" & My.Settings.Server & ";userid='" & TextBox6.Text & "';password='" & TextBox2.Text & "';database='" & TextBox1.Text & "'"
         Dim reader2 As MySqlDataReader
-        Mysqlcon.Open()
-        query = "TRUNCATE TABLE `" & TextBox1.Text.Replace("`", "``") & "`.Config"
-        Mysqlcon.Close()
-
         Try
+            Mysqlcon.Open()
+            query = "TRUNCATE TABLE `" & TextBox1.Text.Replace("`", "``") & "`.Config"
+            Mysqlcon.Close()
+
             ' Each row is a separate insert with no transaction. If one fails, the rows already
             ' inserted stay and the rest are skipped.
             For i = 1 To ListView5.Items.Count Step 1

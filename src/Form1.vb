@@ -80,7 +80,7 @@ Partial Public Class Form1
     ''' without the user clicking.
     ''' </summary>
     Private Sub Form1_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
-        Button2.PerformClick()
+        Button2_Click(Button2, e)
     End Sub
 
     Private Sub Button2_Click(sender As System.Object, e As System.EventArgs) Handles Button2.Click

@@ -6,7 +6,7 @@ Public Class AnalysisTests
     <SetUp>
     Public Sub Analyse()
         Db.AddReadings(Db.Cycle)
-        form.TextBox14.Text = "255"
+        form.TextBox14.Text = "340"
         Ui.Click(form.Button28)
         Ui.Shown.Clear()
     End Sub
@@ -36,11 +36,10 @@ Public Class AnalysisTests
 
     ''' <summary>
     ''' The handler's own rules for one phase of two readings a second apart (a span N of 1): the
-    ''' average halves from 0, the spread folds each reading's distance from the running average.
+    ''' average is their mean, the spread folds each reading's distance from the running average.
     ''' </summary>
     Private Shared Function Expected(first As Double, last As Double, reference As Double) As Double()
-        Dim average1 = first / 2, average = (last + average1) / 2
-        Dim spread = Math.Sqrt((last - average) ^ 2 + (first - average1) ^ 2)
+        Dim average = (first + last) / 2, spread = Math.Abs(last - average)
         Return {1, Math.Max(first, last), Math.Min(first, last), average, spread, Math.Abs(last - first), average - reference, spread, 1}
     End Function
 
@@ -53,8 +52,32 @@ Public Class AnalysisTests
             Assert.That(Numbers(form.ListView3.Items(row), 2, 9), [Is].EqualTo(temperatures(row)).Within(0.000000001), "ListView3 row " & row)
             Assert.That(Numbers(form.ListView8.Items(row), 2, 9), [Is].EqualTo(fluxes(row)).Within(0.000000001), "ListView8 row " & row)
         Next
-        Assert.That(form.CheckBox5.Checked, [Is].True, "|260 - 255| < 10")
-        Assert.That(form.CheckBox1.Checked Or form.CheckBox7.Checked, [Is].False)
+        Assert.That(form.CheckBox1.Checked And form.CheckBox5.Checked, [Is].True, "|94.75 - 95| < 2, |345 - 340| < 10")
+        Assert.That(form.CheckBox7.Checked, [Is].False)
+    End Sub
+
+    ''' <summary>
+    ''' Jobs 15, 16 and 22 on a second cycle, after Reset Tables: the phases are found anew and the
+    ''' run is added beside the first, with the summary and its error bars over both runs.
+    ''' </summary>
+    <Test>
+    Public Sub ASecondAnalysisAddsItsRunBesideTheFirst()
+        Dim second = Db.Cycle.ToArray()
+        second(4) = "90|340"
+        second(5) = "95.5|370"
+        Db.Empty()
+        Db.AddReadings(second)
+        Ui.Click(form.Button41)
+        Ui.Click(form.Button28)
+        Assert.That(String.Join(" ", Cells(form.ListView6.Items(0), 0, 99)), [Is].EqualTo("Denaturation 95.5 370 6 10:00:05"))
+        Assert.That(String.Join(" ", Cells(form.ListView7.Items(0), 0, 99)), [Is].EqualTo("Denaturation 95.5 370 6 10:00:05"))
+        Assert.That(form.ListView10.Items.Cast(Of ListViewItem).Select(Function(i) String.Join(" ", Cells(i, 0, 2))), [Is].EqualTo({"1 94.75", "2 95.5"}))
+        Assert.That(form.TextBox7.Text, [Is].EqualTo("3"))
+        Dim se = {0.375 / Math.Sqrt(2), 12.5 / Math.Sqrt(2)}
+        Assert.That(Numbers(form.ListView12.Items(0), 2, 6), [Is].EqualTo({95.125, 357.5, 0.375, 12.5, se(0), se(1)}).Within(0.000000001))
+        Assert.That(Numbers(form.ListView12.Items(1), 4, 4), [Is].EqualTo({0, 0, 0, 0}), "Annealing is the same in both runs")
+        Assert.That(form.Chart4.Series(0).Points(1).YValues, [Is].EqualTo({95.5, 95.5 + se(0), 95.5 - se(0)}).Within(0.000000001))
+        Assert.That(form.Chart3.Series(0).Points(1).YValues, [Is].EqualTo({370, 370 + se(1), 370 - se(1)}).Within(0.000000001))
     End Sub
 
     ''' <summary>Job 17: Plot charts the rows within the limits and each phase; Refresh redraws without doubling.</summary>
@@ -62,8 +85,8 @@ Public Class AnalysisTests
     Public Sub PlotAndRefreshCharts()
         Assert.That(form.Chart1.Series(0).Points.Count, [Is].EqualTo(17))
         Assert.That(form.Chart6.Series(0).Points.Select(Function(p) p.AxisLabel), [Is].EqualTo({"Denaturation(1)", "Annealing(1)", "Extension(1)", "Finishing(0)"}))
-        Assert.That(form.Chart6.Series(0).Points(0).YValues, [Is].EqualTo({71.25, 71.25 + 52.8872621715286, 71.25 - 52.8872621715286}).Within(0.000000001))
-        Assert.That(form.Chart7.Series(1).Points(0).Label, [Is].EqualTo("260.00 mG"))
+        Assert.That(form.Chart6.Series(0).Points(0).YValues, [Is].EqualTo({94.75, 94.75 + 0.75, 94.75 - 0.75}).Within(0.000000001))
+        Assert.That(form.Chart7.Series(1).Points(0).Label, [Is].EqualTo("345.00 mG"))
         form.TextBox37.Text = "90"
         Ui.Click(form.Button10)
         Assert.That(form.Chart1.Series(0).Points.Count, [Is].EqualTo(15), "94 and 95.5 are past the upper limit")
@@ -75,7 +98,7 @@ Public Class AnalysisTests
     Public Sub ResetTablesAndPlotPhases()
         form.ListView3.Items(0).SubItems(5).Text = "90"
         Ui.Click(form.Button20)
-        Assert.That(form.Chart6.Series(1).Points.Select(Function(p) p.Label), [Is].EqualTo({"90.00°C", "41.50°C", "54.25°C", "0.00°C"}))
+        Assert.That(form.Chart6.Series(1).Points.Select(Function(p) p.Label), [Is].EqualTo({"90.00°C", "55.00°C", "72.00°C", "0.00°C"}))
         Assert.That(form.Chart7.Series(0).Points.Count, [Is].EqualTo(4))
         Ui.Click(form.Button41)
         For Each list In {form.ListView3, form.ListView8}
@@ -90,29 +113,35 @@ Public Class AnalysisTests
     ''' </summary>
     <Test>
     Public Sub RunsAreAddedSummarisedPlottedClearedAndLoaded()
-        Assert.That(Cells(form.ListView10.Items(0), 0, 5), [Is].EqualTo({"1", "71.25", "41.5", "54.25", "0"}))
+        Assert.That(Cells(form.ListView10.Items(0), 0, 5), [Is].EqualTo({"1", "94.75", "55", "72", "0"}))
         Assert.That(form.TextBox7.Text, [Is].EqualTo("2"))
         Ui.Click(form.Button37)
         Assert.That(Ui.Shown, [Is].EqualTo({"there is no additional data"}))
 
-        form.ListView3.Items(0).SubItems(5).Text = "81.25"
+        form.ListView3.Items(0).SubItems(5).Text = "104.75"
+        form.ListView8.Items(0).SubItems(5).Text = "365"
         Ui.Click(form.Button11)
-        Assert.That(Cells(form.ListView10.Items(1), 0, 5), [Is].EqualTo({"2", "81.25", "41.5", "54.25", "0"}))
+        Assert.That(Cells(form.ListView10.Items(1), 0, 5), [Is].EqualTo({"2", "104.75", "55", "72", "0"}))
         Assert.That(form.TextBox7.Text, [Is].EqualTo("3"))
-        Assert.That(Numbers(form.ListView12.Items(0), 2, 6), [Is].EqualTo({76.25, 260, 5, 0, 5 / Math.Sqrt(2), 0}).Within(0.000000001))
-        Assert.That(Numbers(form.ListView12.Items(1), 2, 6), [Is].EqualTo({41.5, 290, 0, 0, 0, 0}))
+        Assert.That(Numbers(form.ListView12.Items(0), 2, 6), [Is].EqualTo({99.75, 355, 5, 10, 5 / Math.Sqrt(2), 10 / Math.Sqrt(2)}).Within(0.000000001))
+        Assert.That(Numbers(form.ListView12.Items(1), 2, 6), [Is].EqualTo({55, 385, 0, 0, 0, 0}))
 
         Ui.Click(form.Button37)
         Assert.That(form.ListView11.Items.Count, [Is].EqualTo(3))
         Assert.That(form.TextBox7.Text, [Is].EqualTo("4"))
-        Assert.That(form.ListView12.Items(0).SubItems(2).Text, [Is].EqualTo(CStr(((71.25 + 81.25) / 2 + 81.25) / 2)))
+        Assert.That(Numbers(form.ListView12.Items(0), 2, 2), [Is].EqualTo({(94.75 + 2 * 104.75) / 3, (345 + 2 * 365) / 3}).Within(0.000000001))
+        Assert.That(form.Chart4.Series(0).Points.Count, [Is].EqualTo(3), "each run once")
+        ErrorBarsAreThePhasesStandardErrors()
+        Ui.Click(form.Button11)
+        Assert.That(Numbers(form.ListView12.Items(0), 2, 2), [Is].EqualTo({(94.75 + 3 * 104.75) / 4, (345 + 3 * 365) / 4}).Within(0.000000001))
 
         For Each choice In {"Temperature vs Thermal Phase", "Flux Magnetic vs Thermal Phase", "All"}
             form.ComboBox9.Text = choice
             Ui.Click(form.Button15)
             Assert.That({form.Chart4, form.Chart3}.Select(Function(c) c.Series(0).Points.Count + c.Series(4).Points.Count),
-                        [Is].EqualTo(If(choice = "All", {6, 6}, If(choice.StartsWith("Temperature"), {6, 0}, {0, 6}))), choice)
+                        [Is].EqualTo(If(choice = "All", {8, 8}, If(choice.StartsWith("Temperature"), {8, 0}, {0, 8}))), choice)
         Next
+        ErrorBarsAreThePhasesStandardErrors()
         Ui.Click(form.Button23)
         Assert.That(form.Chart4.Series.Concat(form.Chart3.Series).Sum(Function(s) s.Points.Count), [Is].EqualTo(0))
 
@@ -123,6 +152,15 @@ Public Class AnalysisTests
         Ui.Click(form.Button16)
         Assert.That(form.ListView10.Items.Count + form.ListView11.Items.Count, [Is].EqualTo(0))
         Assert.That(form.ListView12.Items.Cast(Of ListViewItem).SelectMany(Function(i) Cells(i, 2, 99)).Distinct(), [Is].EqualTo({"0"}))
+    End Sub
+
+    ''' <summary>Run 2's denaturation point: its bar is the phase's standard error, temperature (column 6) or flux (7).</summary>
+    Private Sub ErrorBarsAreThePhasesStandardErrors()
+        For Each bar In {(form.Chart4, 104.75, 6), (form.Chart3, 365.0, 7)}
+            Dim se = CDbl(form.ListView12.Items(0).SubItems(bar.Item3).Text)
+            Assert.That(se, [Is].GreaterThan(0))
+            Assert.That(bar.Item1.Series(0).Points(1).YValues, [Is].EqualTo({bar.Item2, bar.Item2 + se, bar.Item2 - se}).Within(0.000000001), bar.Item1.Name)
+        Next
     End Sub
 
     Private Shared Function Saved(export As Button, excel As Boolean) As String()

@@ -56,6 +56,9 @@ Public Class DatabaseTests
         Ui.Click(form.Button14)
         Assert.That(Db.Count("Config"), [Is].EqualTo(0))
         Assert.That(form.ListView5.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(2).Text).Distinct(), [Is].EqualTo({""}))
+        Db.Login(form, "wrong")
+        Ui.Click(form.Button13)
+        Assert.That(Ui.Shown.Last(), Does.Contain("Access denied for user 'workbench'"))
     End Sub
 
     ''' <summary>
@@ -96,10 +99,18 @@ Public Class DatabaseTests
         Assert.That(Ui.Errors, [Is].Empty)
     End Sub
 
-    ''' <summary>Job 15 on readings that hold no full cycle yet: the rows it has are labelled and the form runs on.</summary>
+    ''' <summary>
+    ''' Job 15 on readings that hold no full cycle yet, with a blank and a null reading among them: the
+    ''' rows it has are labelled and the form runs on; a wrong password gets the connector's message.
+    ''' </summary>
     <Test>
     Public Sub AnalyseOnAPartialCycleLabelsTheRowsItHas()
-        Db.AddReadings("25|300", "26|301", "94|340", "95|345")
+        Db.AddReadings("25|300", "26|301", "|", "94|340", "95|345")
+        Db.Execute("INSERT INTO Temperature VALUES (6, '10:00:05', NULL, '350')")
+        Db.Login(form, "wrong")
+        Ui.Click(form.Button28)
+        Assert.That(Ui.Shown.Last(), Does.Contain("Access denied for user 'workbench'"))
+        Db.Login(form)
         Ui.Click(form.Button28)
         Assert.That(form.ListView1.Items.Cast(Of ListViewItem).Select(Function(r) r.SubItems(6).Text), [Is].EqualTo({"Initial", "Initial", "Denaturation", "Denaturation"}))
         Assert.That(form.Visible, [Is].True)

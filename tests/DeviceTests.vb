@@ -98,11 +98,17 @@ Public Class DeviceTests
         Assert.That(IO.File.ReadAllText(log), [Is].EqualTo("01"))
     End Sub
 
-    ''' <summary>Job 14: Clear empties ListView1.</summary>
+    ''' <summary>Job 14: Clear empties ListView1, and so does Start in the "Clear data" mode, without polling.</summary>
     <Test>
     Public Sub ClearEmptiesTheReadings()
         form.ListView1.Items.Add("1")
         Ui.Click(form.Button18)
         Assert.That(form.ListView1.Items.Count, [Is].EqualTo(0))
+        form.ListView1.Items.Add("1")
+        form.ComboBox1.Text = "Clear data"
+        Ui.Click(form.Button17)
+        Assert.That(form.ListView1.Items.Count, [Is].EqualTo(0))
+        Assert.That(form.Timer1.Enabled, [Is].False)
+        Assert.That(form.ListView5.Items(2).SubItems(2).Text, [Is].EqualTo("Clear"))
     End Sub
 End Class
