@@ -112,7 +112,7 @@ Partial Public Class Form1
     ''' midnight, NTime = 0.5 + 86400 = 86400.5, which ends the loop.
     ''' </summary>
     Sub wait(ByVal Dt As Double)
-        Dim DDay As Double = Date.Now.DayOfYear
+        Dim DDay As Double = Date.Today.ToOADate
         Dim STime As Double = Date.Now.TimeOfDay.TotalSeconds
         Dim NDay As Double
         Dim NTime As Double
@@ -120,7 +120,7 @@ Partial Public Class Form1
         Try
             Do
                 Application.DoEvents()
-                NDay = Date.Now.DayOfYear
+                NDay = Date.Today.ToOADate
                 NTime = Date.Now.TimeOfDay.TotalSeconds
                 DDiff = NDay - DDay
                 NTime = NTime + (24 * 60 * 60 * DDiff)

@@ -85,12 +85,12 @@ Partial Public Class Form1
                 ' 24.5.
                 Chart6.Series(0).Points.AddXY(ListView3.Items(j - 1).SubItems(1).Text.ToString & "(" & ListView3.Items(j - 1).SubItems(10).Text.ToString & ")", CDbl(ListView3.Items(j - 1).SubItems(5).Text.ToString), CDbl(ListView3.Items(j - 1).SubItems(5).Text.ToString) + CDbl(ListView3.Items(j - 1).SubItems(6).Text.ToString), CDbl(ListView3.Items(j - 1).SubItems(5).Text.ToString) - CDbl(ListView3.Items(j - 1).SubItems(6).Text.ToString))
                 Chart6.Series(1).Points.AddXY(ListView3.Items(j - 1).SubItems(1).Text.ToString, CDbl(ListView3.Items(j - 1).SubItems(5).Text))
-                ' Points(j - 1) only matches the point just added if Series(1) was empty before
-                ' the loop. Example: 23.456 gives the label "23.46°C".
-                Chart6.Series(1).Points(j - 1).Label = FormatNumber(CDbl(ListView3.Items(j - 1).SubItems(5).Text.ToString), 2) & Chr(176) & "C"
-                Chart6.Series(0).Points(j - 1).Label = "cycle 1  "
+                ' The last point of each series is the one just added, also when the series held
+                ' points before the loop. Example: 23.456 gives the label "23.46°C".
+                Chart6.Series(1).Points(Chart6.Series(1).Points.Count - 1).Label = FormatNumber(CDbl(ListView3.Items(j - 1).SubItems(5).Text.ToString), 2) & Chr(176) & "C"
+                Chart6.Series(0).Points(Chart6.Series(0).Points.Count - 1).Label = "cycle 1  "
                 ' The label text is set but painted transparent, so it does not show.
-                Chart6.Series(0).Points(j - 1).LabelForeColor = Color.Transparent
+                Chart6.Series(0).Points(Chart6.Series(0).Points.Count - 1).LabelForeColor = Color.Transparent
                 Chart6.ChartAreas("ChartArea1").AxisY.Title = "Temperature" & "(" & Chr(176) & "C" & ")"
                 ' NaN puts both axes on automatic scaling, fitted to the points plotted so far.
                 Chart6.ChartAreas("ChartArea1").AxisY.Maximum = Double.NaN
@@ -116,9 +116,9 @@ Partial Public Class Form1
                 ' read in mG.
                 Chart7.Series(0).Points.AddXY(ListView8.Items(h - 1).SubItems(1).Text.ToString & "(" & ListView8.Items(h - 1).SubItems(10).Text.ToString & ")", CDbl(ListView8.Items(h - 1).SubItems(5).Text.ToString), CDbl(ListView8.Items(h - 1).SubItems(5).Text.ToString) + CDbl(ListView8.Items(h - 1).SubItems(6).Text.ToString), CDbl(ListView8.Items(h - 1).SubItems(5).Text.ToString) - CDbl(ListView8.Items(h - 1).SubItems(6).Text.ToString))
                 Chart7.Series(1).Points.AddXY(ListView8.Items(h - 1).SubItems(1).Text.ToString, CDbl(ListView8.Items(h - 1).SubItems(5).Text))
-                Chart7.Series(1).Points(h - 1).Label = FormatNumber(CDbl(ListView8.Items(h - 1).SubItems(5).Text.ToString), 2) & " mG"
-                Chart7.Series(0).Points(h - 1).Label = "cycle 1  "
-                Chart7.Series(0).Points(h - 1).LabelForeColor = Color.Transparent
+                Chart7.Series(1).Points(Chart7.Series(1).Points.Count - 1).Label = FormatNumber(CDbl(ListView8.Items(h - 1).SubItems(5).Text.ToString), 2) & " mG"
+                Chart7.Series(0).Points(Chart7.Series(0).Points.Count - 1).Label = "cycle 1  "
+                Chart7.Series(0).Points(Chart7.Series(0).Points.Count - 1).LabelForeColor = Color.Transparent
                 Chart7.ChartAreas("ChartArea1").AxisY.Title = "Flux Magnetic(mG)"
                 Chart7.ChartAreas("ChartArea1").AxisX.Title = "Phase"
                 Chart7.ChartAreas("ChartArea1").AxisY.Maximum = Double.NaN

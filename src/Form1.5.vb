@@ -64,7 +64,7 @@ Partial Public Class Form1
         Next
 
         Try
-            For j As Integer = 1 To 3
+            For j As Integer = 1 To ListView3.Items.Count
                 ' Column 3 of ListView6 and of ListView7 give the first and last ListView1 rows of the
                 ' phase, 1-based and inclusive. A missing row or a non-numeric cell throws into the Catch,
                 ' and the phases before it keep their results.
@@ -76,16 +76,14 @@ Partial Public Class Form1
                         ListView3.Items(j - 1).SubItems(3).Text = ListView1.Items(i - 1).SubItems(2).Text
                         ListView8.Items(j - 1).SubItems(3).Text = ListView1.Items(i - 1).SubItems(3).Text
                     Else
-                        ' And evaluates both operands, so the CDec conversions run before the
-                        ' emptiness tests, and an empty cell throws here whatever those tests say, into
-                        ' the Catch that ends this loop.
-                        If CDec(ListView1.Items(i - 1).SubItems(2).Text) > CDec(ListView3.Items(j - 1).SubItems(3).Text) And ListView1.Items(i - 1).SubItems(2).Text.ToString <> "" And ListView3.Items(j - 1).SubItems(3).Text <> "" Then
+                        ' The emptiness tests come first and AndAlso skips the conversions of an empty cell.
+                        If ListView1.Items(i - 1).SubItems(2).Text.ToString <> "" AndAlso ListView3.Items(j - 1).SubItems(3).Text <> "" AndAlso CDec(ListView1.Items(i - 1).SubItems(2).Text) > CDec(ListView3.Items(j - 1).SubItems(3).Text) Then
                             ListView3.Items(j - 1).SubItems(3).Text = CDec(ListView1.Items(i - 1).SubItems(2).Text)
                         Else
                             ListView3.Items(j - 1).SubItems(3).Text = CDec(ListView3.Items(j - 1).SubItems(3).Text)
                         End If
 
-                        If CDec(ListView1.Items(i - 1).SubItems(3).Text.ToString) > CDec(ListView8.Items(j - 1).SubItems(3).Text) And ListView1.Items(i - 1).SubItems(3).Text.ToString <> "" And ListView8.Items(j - 1).SubItems(3).Text <> "" Then
+                        If ListView1.Items(i - 1).SubItems(3).Text.ToString <> "" AndAlso ListView8.Items(j - 1).SubItems(3).Text <> "" AndAlso CDec(ListView1.Items(i - 1).SubItems(3).Text.ToString) > CDec(ListView8.Items(j - 1).SubItems(3).Text) Then
                             ListView8.Items(j - 1).SubItems(3).Text = CDec(ListView1.Items(i - 1).SubItems(3).Text.ToString)
                         Else
                             ListView8.Items(j - 1).SubItems(3).Text = CDec(ListView8.Items(j - 1).SubItems(3).Text)
@@ -93,19 +91,18 @@ Partial Public Class Form1
 
                     End If
 
-                    ' Text = 0 compares as a number, so a cell reading 0 counts as unset, and the next
-                    ' sample replaces the minimum even when 0 was a real reading.
-                    If ListView3.Items(j - 1).SubItems(4).Text = 0 Then
+                    ' The phase's first sample sets the minimum, so a real reading of 0 stays the minimum.
+                    If i = setD_1 Then
                         ListView3.Items(j - 1).SubItems(4).Text = ListView1.Items(i - 1).SubItems(2).Text
                         ListView8.Items(j - 1).SubItems(4).Text = ListView1.Items(i - 1).SubItems(3).Text
                     Else
-                        If CDec(ListView1.Items(i - 1).SubItems(2).Text.ToString) < CDec(ListView3.Items(j - 1).SubItems(4).Text) And ListView1.Items(i - 1).SubItems(2).Text.ToString <> "" And ListView3.Items(j - 1).SubItems(4).Text <> "" Then
+                        If ListView1.Items(i - 1).SubItems(2).Text.ToString <> "" AndAlso ListView3.Items(j - 1).SubItems(4).Text <> "" AndAlso CDec(ListView1.Items(i - 1).SubItems(2).Text.ToString) < CDec(ListView3.Items(j - 1).SubItems(4).Text) Then
                             ListView3.Items(j - 1).SubItems(4).Text = CDbl(ListView1.Items(i - 1).SubItems(2).Text.ToString)
                         Else
                             ListView3.Items(j - 1).SubItems(4).Text = CDbl(ListView3.Items(j - 1).SubItems(4).Text)
                         End If
 
-                        If CDec(ListView1.Items(i - 1).SubItems(3).Text.ToString) < CDec(ListView8.Items(j - 1).SubItems(4).Text) And ListView1.Items(i - 1).SubItems(3).Text.ToString <> "" And ListView8.Items(j - 1).SubItems(4).Text <> "" Then
+                        If ListView1.Items(i - 1).SubItems(3).Text.ToString <> "" AndAlso ListView8.Items(j - 1).SubItems(4).Text <> "" AndAlso CDec(ListView1.Items(i - 1).SubItems(3).Text.ToString) < CDec(ListView8.Items(j - 1).SubItems(4).Text) Then
                             ListView8.Items(j - 1).SubItems(4).Text = CDbl(ListView1.Items(i - 1).SubItems(3).Text.ToString)
                         Else
                             ListView8.Items(j - 1).SubItems(4).Text = CDbl(ListView8.Items(j - 1).SubItems(4).Text)
@@ -124,20 +121,19 @@ Partial Public Class Form1
 
                     ListView8.Items(j - 1).SubItems(5).Text = CDbl((ListView1.Items(i - 1).SubItems(3).Text)) + CDbl(ListView8.Items(j - 1).SubItems(5).Text) * (i - setD_1)
                     ListView8.Items(j - 1).SubItems(5).Text = CDbl((ListView8.Items(j - 1).SubItems(5).Text) / (i - setD_1 + 1))
-                    ' The spread builds up as sqrt(prev² + (x − current average)² / N), so after the
-                    ' last sample it equals sqrt(Σ(x − avg)² / N). N is the end index minus the start
-                    ' index, which is one less than the inclusive sample count, and a zero span
-                    ' divides by zero.
-                    ListView3.Items(j - 1).SubItems(6).Text = CDbl(System.Math.Sqrt(System.Math.Pow((CDec(ListView1.Items(i - 1).SubItems(2).Text) - CDec(ListView3.Items(j - 1).SubItems(5).Text)), 2) / (CInt(ListView7.Items(j - 1).SubItems(3).Text) - CInt(ListView6.Items(j - 1).SubItems(3).Text)) + System.Math.Pow((ListView3.Items(j - 1).SubItems(6).Text), 2)))
-                    ListView8.Items(j - 1).SubItems(6).Text = CDbl(System.Math.Sqrt(System.Math.Pow((CDec(ListView1.Items(i - 1).SubItems(3).Text) - CDec(ListView8.Items(j - 1).SubItems(5).Text)), 2) / (CInt(ListView7.Items(j - 1).SubItems(3).Text) - CInt(ListView6.Items(j - 1).SubItems(3).Text)) + System.Math.Pow((ListView8.Items(j - 1).SubItems(6).Text), 2)))
+                    ' The spread builds up as sqrt(prev² + (x − previous average)(x − average) / N), N
+                    ' the phase's sample count, so after the last sample it equals sqrt(Σ(x − avg)² / N).
+                    ' The product is (x − average)² times k / (k − 1) for the k-th sample, and 0 for the first.
+                    ListView3.Items(j - 1).SubItems(6).Text = CDbl(System.Math.Sqrt(System.Math.Pow((CDec(ListView1.Items(i - 1).SubItems(2).Text) - CDec(ListView3.Items(j - 1).SubItems(5).Text)), 2) * (i - setD_1 + 1) / System.Math.Max(i - setD_1, 1) / (CInt(ListView7.Items(j - 1).SubItems(3).Text) - CInt(ListView6.Items(j - 1).SubItems(3).Text) + 1) + System.Math.Pow((ListView3.Items(j - 1).SubItems(6).Text), 2)))
+                    ListView8.Items(j - 1).SubItems(6).Text = CDbl(System.Math.Sqrt(System.Math.Pow((CDec(ListView1.Items(i - 1).SubItems(3).Text) - CDec(ListView8.Items(j - 1).SubItems(5).Text)), 2) * (i - setD_1 + 1) / System.Math.Max(i - setD_1, 1) / (CInt(ListView7.Items(j - 1).SubItems(3).Text) - CInt(ListView6.Items(j - 1).SubItems(3).Text) + 1) + System.Math.Pow((ListView8.Items(j - 1).SubItems(6).Text), 2)))
                     ' Offset of the phase average from the reference in ListView9, using column 2 for
                     ' temperature and column 3 for flux.
                     ListView3.Items(j - 1).SubItems(8).Text = CDbl(ListView3.Items(j - 1).SubItems(5).Text) - CDbl(ListView9.Items(j - 1).SubItems(2).Text)
                     ListView8.Items(j - 1).SubItems(8).Text = CDbl(ListView8.Items(j - 1).SubItems(5).Text) - CDbl(ListView9.Items(j - 1).SubItems(3).Text)
-                    ' Standard error is the spread over the square root of the same span N, so 0.6
-                    ' over a span of 9 gives 0.2.
-                    ListView3.Items(j - 1).SubItems(9).Text = CDbl(ListView3.Items(j - 1).SubItems(6).Text) / System.Math.Sqrt(CInt(ListView7.Items(j - 1).SubItems(3).Text) - CInt(ListView6.Items(j - 1).SubItems(3).Text))
-                    ListView8.Items(j - 1).SubItems(9).Text = CDbl(ListView8.Items(j - 1).SubItems(6).Text) / System.Math.Sqrt(CInt(ListView7.Items(j - 1).SubItems(3).Text) - CInt(ListView6.Items(j - 1).SubItems(3).Text))
+                    ' Standard error is the spread over the square root of the same sample count N, so
+                    ' 0.6 over 9 samples gives 0.2.
+                    ListView3.Items(j - 1).SubItems(9).Text = CDbl(ListView3.Items(j - 1).SubItems(6).Text) / System.Math.Sqrt(CInt(ListView7.Items(j - 1).SubItems(3).Text) - CInt(ListView6.Items(j - 1).SubItems(3).Text) + 1)
+                    ListView8.Items(j - 1).SubItems(9).Text = CDbl(ListView8.Items(j - 1).SubItems(6).Text) / System.Math.Sqrt(CInt(ListView7.Items(j - 1).SubItems(3).Text) - CInt(ListView6.Items(j - 1).SubItems(3).Text) + 1)
 
                     ' Stamps the run number on every phase row.
                     ListView3.Items(j - 1).SubItems(10).Text = TextBox7.Text
@@ -201,6 +197,9 @@ Partial Public Class Form1
             Temppg1 = ListView10.Items(0).SubItems(3).Text
             Temppg2 = ListView11.Items(0).SubItems(3).Text
 
+            Dim TempFin1 As Double = ListView10.Items(0).SubItems(4).Text
+            Dim TempFin2 As Double = ListView11.Items(0).SubItems(4).Text
+
             For i As Integer = 0 To ListView10.Items.Count - 1
                 TempSum1 = ((ListView10.Items(i).SubItems(1).Text) + TempSum1 * i) / (i + 1)
                 TempSum2 = ((ListView11.Items(i).SubItems(1).Text) + TempSum2 * i) / (i + 1)
@@ -210,6 +209,9 @@ Partial Public Class Form1
 
                 Temppg1 = ((ListView10.Items(i).SubItems(3).Text) + Temppg1 * i) / (i + 1)
                 Temppg2 = ((ListView11.Items(i).SubItems(3).Text) + Temppg2 * i) / (i + 1)
+
+                TempFin1 = ((ListView10.Items(i).SubItems(4).Text) + TempFin1 * i) / (i + 1)
+                TempFin2 = ((ListView11.Items(i).SubItems(4).Text) + TempFin2 * i) / (i + 1)
             Next
             ListView12.Items(0).SubItems(2).Text = TempSum1
             ListView12.Items(0).SubItems(3).Text = TempSum2
@@ -219,6 +221,9 @@ Partial Public Class Form1
 
             ListView12.Items(2).SubItems(2).Text = Temppg1
             ListView12.Items(2).SubItems(3).Text = Temppg2
+
+            ListView12.Items(3).SubItems(2).Text = TempFin1
+            ListView12.Items(3).SubItems(3).Text = TempFin2
 
             For i As Integer = 0 To 3
                 TempValue = 0
@@ -358,18 +363,18 @@ Partial Public Class Form1
                 Next
             End If
 
-            ' Boxes are only ever set here, never cleared, so a tick from an earlier run stays.
-            ' The test is strict, so an average exactly at the tolerance leaves its box as it was.
-            ' The text operands convert to numbers implicitly, and a non-numeric box throws into
-            ' the Catch and skips every later check.
-            If System.Math.Abs((ListView3.Items(0).SubItems(5).Text - TextBox60.Text)) < TextBox69.Text Then CheckBox1.Checked = True
-            If System.Math.Abs((ListView3.Items(1).SubItems(5).Text - TextBox61.Text)) < TextBox71.Text Then CheckBox3.Checked = True
-            If System.Math.Abs((ListView3.Items(2).SubItems(5).Text - TextBox62.Text)) < TextBox68.Text Then CheckBox2.Checked = True
-            If System.Math.Abs((ListView3.Items(3).SubItems(5).Text - TextBox63.Text)) < TextBox70.Text Then CheckBox4.Checked = True
-            If System.Math.Abs((ListView8.Items(0).SubItems(5).Text - TextBox14.Text)) < TextBox23.Text Then CheckBox5.Checked = True
-            If System.Math.Abs((ListView8.Items(1).SubItems(5).Text - TextBox19.Text)) < TextBox26.Text Then CheckBox7.Checked = True
-            If System.Math.Abs((ListView8.Items(2).SubItems(5).Text - TextBox20.Text)) < TextBox21.Text Then CheckBox6.Checked = True
-            If System.Math.Abs((ListView8.Items(3).SubItems(5).Text - TextBox27.Text)) < TextBox35.Text Then CheckBox8.Checked = True
+            ' Each box shows whether this run's average is within its tolerance, so a failing run
+            ' clears a tick from an earlier one. The test is strict, so an average exactly at the
+            ' tolerance clears its box. The text operands convert to numbers implicitly, and a
+            ' non-numeric box throws into the Catch and skips every later check.
+            CheckBox1.Checked = System.Math.Abs((ListView3.Items(0).SubItems(5).Text - TextBox60.Text)) < TextBox69.Text
+            CheckBox3.Checked = System.Math.Abs((ListView3.Items(1).SubItems(5).Text - TextBox61.Text)) < TextBox71.Text
+            CheckBox2.Checked = System.Math.Abs((ListView3.Items(2).SubItems(5).Text - TextBox62.Text)) < TextBox68.Text
+            CheckBox4.Checked = System.Math.Abs((ListView3.Items(3).SubItems(5).Text - TextBox63.Text)) < TextBox70.Text
+            CheckBox5.Checked = System.Math.Abs((ListView8.Items(0).SubItems(5).Text - TextBox14.Text)) < TextBox23.Text
+            CheckBox7.Checked = System.Math.Abs((ListView8.Items(1).SubItems(5).Text - TextBox19.Text)) < TextBox26.Text
+            CheckBox6.Checked = System.Math.Abs((ListView8.Items(2).SubItems(5).Text - TextBox20.Text)) < TextBox21.Text
+            CheckBox8.Checked = System.Math.Abs((ListView8.Items(3).SubItems(5).Text - TextBox27.Text)) < TextBox35.Text
 
         Catch ex As Exception
 

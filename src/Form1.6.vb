@@ -81,6 +81,10 @@ Partial Public Class Form1
                 Dim mean7 As Double
                 mean6 = ListView10.Items(0).SubItems(3).Text
                 mean7 = ListView11.Items(0).SubItems(3).Text
+                Dim mean8 As Double
+                Dim mean9 As Double
+                mean8 = ListView10.Items(0).SubItems(4).Text
+                mean9 = ListView11.Items(0).SubItems(4).Text
                 For j = 0 To (ListView10.Items.Count - 1)
                     mean1 = (ListView10.Items(j).SubItems(1).Text + mean1 * j) / (j + 1)
                     mean2 = (ListView11.Items(j).SubItems(1).Text + mean2 * j) / (j + 1)
@@ -88,6 +92,8 @@ Partial Public Class Form1
                     mean4 = (ListView11.Items(j).SubItems(2).Text + mean4 * j) / (j + 1)
                     mean6 = (ListView10.Items(j).SubItems(3).Text + mean6 * j) / (j + 1)
                     mean7 = (ListView11.Items(j).SubItems(3).Text + mean7 * j) / (j + 1)
+                    mean8 = (ListView10.Items(j).SubItems(4).Text + mean8 * j) / (j + 1)
+                    mean9 = (ListView11.Items(j).SubItems(4).Text + mean9 * j) / (j + 1)
                 Next
                 ListView12.Items(0).SubItems(2).Text = mean1
                 ListView12.Items(0).SubItems(3).Text = mean2
@@ -95,6 +101,8 @@ Partial Public Class Form1
                 ListView12.Items(1).SubItems(3).Text = mean4
                 ListView12.Items(2).SubItems(2).Text = mean6
                 ListView12.Items(2).SubItems(3).Text = mean7
+                ListView12.Items(3).SubItems(2).Text = mean8
+                ListView12.Items(3).SubItems(3).Text = mean9
 
                 'calculate standard deviation
                 For i = 0 To 3
@@ -129,9 +137,8 @@ Partial Public Class Form1
 
             Dim Q As Integer
             Dim P As Integer
-            ' The mean step fills rows 0 to 2 only, so row 3 keeps its padded 0 unless it is set
-            ' elsewhere. A 0 there plots three data series (0 to 2) with labels 4 to 6. Otherwise
-            ' four data series are plotted with labels 4 to 7.
+            ' A zero mean in row 3, the fourth phase, plots three data series (0 to 2) with labels 4
+            ' to 6. Otherwise four data series are plotted with labels 4 to 7.
             If ListView12.Items(3).SubItems(2).Text = 0 Then
                 Q = 2
                 P = 6

@@ -150,6 +150,9 @@ Partial Public Class Form1
         Dim c As Double = 0
         Dim d As Double = 0
 
+        Dim f As Double = 0
+        Dim g As Double = 0
+
         Try
             ' Appends a "0" per column to every summary row so subitems 2 to 7 exist before they
             ' are written; existing subitems keep their index.
@@ -165,6 +168,8 @@ Partial Public Class Form1
             d = ListView11.Items(0).SubItems(2).Text
             stdsxyz = ListView10.Items(0).SubItems(3).Text
             stdsyxz = ListView11.Items(0).SubItems(3).Text
+            f = ListView10.Items(0).SubItems(4).Text
+            g = ListView11.Items(0).SubItems(4).Text
 
             For coloum = 0 To ListView10.Items.Count - 1
 
@@ -176,18 +181,22 @@ Partial Public Class Form1
                 d = (ListView11.Items(coloum).SubItems((2)).Text + d * coloum) / (coloum + 1)
                 stdsxyz = (ListView10.Items(coloum).SubItems((3)).Text + stdsxyz * coloum) / (coloum + 1)
                 stdsyxz = (ListView11.Items(coloum).SubItems((3)).Text + stdsyxz * coloum) / (coloum + 1)
+                f = (ListView10.Items(coloum).SubItems((4)).Text + f * coloum) / (coloum + 1)
+                g = (ListView11.Items(coloum).SubItems((4)).Text + g * coloum) / (coloum + 1)
 
 
 
             Next
 
-            ' This handler writes means only into rows 0 to 2.
+            ' One mean per phase, rows 0 to 3.
             ListView12.Items(0).SubItems((2)).Text = a
             ListView12.Items(0).SubItems((3)).Text = b
             ListView12.Items(1).SubItems((2)).Text = c
             ListView12.Items(1).SubItems((3)).Text = d
             ListView12.Items(2).SubItems((2)).Text = stdsxyz
             ListView12.Items(2).SubItems((3)).Text = stdsyxz
+            ListView12.Items(3).SubItems((2)).Text = f
+            ListView12.Items(3).SubItems((3)).Text = g
 
             ' Row i uses reading column i + 1. With three phases the fourth column is missing, the
             ' throw is caught, and rows 0 to 2 keep their results.
@@ -228,12 +237,14 @@ Partial Public Class Form1
     Private Sub Button16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button16.Click
         ListView10.Items.Clear()
         ListView11.Items.Clear()
+        ' The next run added is run 1 again, the first row of the emptied tables.
+        TextBox7.Text = 1
         For row = 1 To ListView12.Items.Count
             ListView12.Items(row - 1).SubItems(0).Text = ListView12.Items(row - 1).SubItems(0).Text
             ListView12.Items(row - 1).SubItems(1).Text = ListView12.Items(row - 1).SubItems(1).Text
             ' Zeroing the mean in row 3 makes the plot handlers use three phases until it is set
             ' again.
-            For column1 = 2 To ListView12.Columns.Count
+            For column1 = 2 To ListView12.Columns.Count - 1
                 ListView12.Items(row - 1).SubItems(column1).Text = 0
             Next
         Next

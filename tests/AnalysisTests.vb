@@ -35,24 +35,24 @@ Public Class AnalysisTests
     End Sub
 
     ''' <summary>
-    ''' The handler's own rules for one phase of two readings a second apart (a span N of 1): the
-    ''' average is their mean, the spread folds each reading's distance from the running average.
+    ''' One phase of two readings a second apart: the average is their mean, the spread their
+    ''' standard deviation and the error that over the square root of the sample count, 2.
     ''' </summary>
     Private Shared Function Expected(first As Double, last As Double, reference As Double) As Double()
         Dim average = (first + last) / 2, spread = Math.Abs(last - average)
-        Return {1, Math.Max(first, last), Math.Min(first, last), average, spread, Math.Abs(last - first), average - reference, spread, 1}
+        Return {1, Math.Max(first, last), Math.Min(first, last), average, spread, Math.Abs(last - first), average - reference, spread / Math.Sqrt(2), 1}
     End Function
 
     ''' <summary>Job 16: duration, extremes, average, spread, offset, error and run of each phase.</summary>
     <Test>
     Public Sub PhaseStatisticsFollowTheHandlersFormulas()
-        Dim temperatures = {Expected(94, 95.5, 95), Expected(54, 56, 55), Expected(71, 73, 72)}
-        Dim fluxes = {Expected(340, 350, 0), Expected(380, 390, 0), Expected(410, 420, 0)}
-        For row = 0 To 2
+        Dim temperatures = {Expected(94, 95.5, 95), Expected(54, 56, 55), Expected(71, 73, 72), Expected(5, 3, 4)}
+        Dim fluxes = {Expected(340, 350, 0), Expected(380, 390, 0), Expected(410, 420, 0), Expected(440, 450, 0)}
+        For row = 0 To 3
             Assert.That(Numbers(form.ListView3.Items(row), 2, 9), [Is].EqualTo(temperatures(row)).Within(0.000000001), "ListView3 row " & row)
             Assert.That(Numbers(form.ListView8.Items(row), 2, 9), [Is].EqualTo(fluxes(row)).Within(0.000000001), "ListView8 row " & row)
         Next
-        Assert.That(form.CheckBox1.Checked And form.CheckBox5.Checked, [Is].True, "|94.75 - 95| < 2, |345 - 340| < 10")
+        Assert.That(form.CheckBox1.Checked And form.CheckBox5.Checked And form.CheckBox4.Checked, [Is].True, "|94.75 - 95| < 2, |345 - 340| < 10, |4 - 4| < 2")
         Assert.That(form.CheckBox7.Checked, [Is].False)
     End Sub
 
@@ -76,6 +76,10 @@ Public Class AnalysisTests
         Dim se = {0.375 / Math.Sqrt(2), 12.5 / Math.Sqrt(2)}
         Assert.That(Numbers(form.ListView12.Items(0), 2, 6), [Is].EqualTo({95.125, 357.5, 0.375, 12.5, se(0), se(1)}).Within(0.000000001))
         Assert.That(Numbers(form.ListView12.Items(1), 4, 4), [Is].EqualTo({0, 0, 0, 0}), "Annealing is the same in both runs")
+        Assert.That(Numbers(form.ListView12.Items(3), 2, 6), [Is].EqualTo({4, 445, 0, 0, 0, 0}), "and so is Finishing")
+        Assert.That(Numbers(form.ListView3.Items(0), 6, 4), [Is].EqualTo({0, 0, 0.5, 0}), "one denaturation sample: spread, range, offset, error")
+        Assert.That(form.CheckBox1.Checked, [Is].True, "|95.5 - 95| < 2")
+        Assert.That(form.CheckBox5.Checked, [Is].False, "|370 - 340| > 10")
         Assert.That(form.Chart4.Series(0).Points(1).YValues, [Is].EqualTo({95.5, 95.5 + se(0), 95.5 - se(0)}).Within(0.000000001))
         Assert.That(form.Chart3.Series(0).Points(1).YValues, [Is].EqualTo({370, 370 + se(1), 370 - se(1)}).Within(0.000000001))
     End Sub
@@ -84,7 +88,7 @@ Public Class AnalysisTests
     <Test>
     Public Sub PlotAndRefreshCharts()
         Assert.That(form.Chart1.Series(0).Points.Count, [Is].EqualTo(17))
-        Assert.That(form.Chart6.Series(0).Points.Select(Function(p) p.AxisLabel), [Is].EqualTo({"Denaturation(1)", "Annealing(1)", "Extension(1)", "Finishing(0)"}))
+        Assert.That(form.Chart6.Series(0).Points.Select(Function(p) p.AxisLabel), [Is].EqualTo({"Denaturation(1)", "Annealing(1)", "Extension(1)", "Finishing(1)"}))
         Assert.That(form.Chart6.Series(0).Points(0).YValues, [Is].EqualTo({94.75, 94.75 + 0.75, 94.75 - 0.75}).Within(0.000000001))
         Assert.That(form.Chart7.Series(1).Points(0).Label, [Is].EqualTo("345.00 mG"))
         form.TextBox37.Text = "90"
@@ -98,7 +102,7 @@ Public Class AnalysisTests
     Public Sub ResetTablesAndPlotPhases()
         form.ListView3.Items(0).SubItems(5).Text = "90"
         Ui.Click(form.Button20)
-        Assert.That(form.Chart6.Series(1).Points.Select(Function(p) p.Label), [Is].EqualTo({"90.00°C", "55.00°C", "72.00°C", "0.00°C"}))
+        Assert.That(form.Chart6.Series(1).Points.Select(Function(p) p.Label), [Is].EqualTo({"90.00°C", "55.00°C", "72.00°C", "4.00°C"}))
         Assert.That(form.Chart7.Series(0).Points.Count, [Is].EqualTo(4))
         Ui.Click(form.Button41)
         For Each list In {form.ListView3, form.ListView8}
@@ -113,23 +117,26 @@ Public Class AnalysisTests
     ''' </summary>
     <Test>
     Public Sub RunsAreAddedSummarisedPlottedClearedAndLoaded()
-        Assert.That(Cells(form.ListView10.Items(0), 0, 5), [Is].EqualTo({"1", "94.75", "55", "72", "0"}))
+        Assert.That(Cells(form.ListView10.Items(0), 0, 5), [Is].EqualTo({"1", "94.75", "55", "72", "4"}))
         Assert.That(form.TextBox7.Text, [Is].EqualTo("2"))
         Ui.Click(form.Button37)
         Assert.That(Ui.Shown, [Is].EqualTo({"there is no additional data"}))
 
         form.ListView3.Items(0).SubItems(5).Text = "104.75"
         form.ListView8.Items(0).SubItems(5).Text = "365"
+        form.ListView3.Items(3).SubItems(5).Text = "6"
         Ui.Click(form.Button11)
-        Assert.That(Cells(form.ListView10.Items(1), 0, 5), [Is].EqualTo({"2", "104.75", "55", "72", "0"}))
+        Assert.That(Cells(form.ListView10.Items(1), 0, 5), [Is].EqualTo({"2", "104.75", "55", "72", "6"}))
         Assert.That(form.TextBox7.Text, [Is].EqualTo("3"))
         Assert.That(Numbers(form.ListView12.Items(0), 2, 6), [Is].EqualTo({99.75, 355, 5, 10, 5 / Math.Sqrt(2), 10 / Math.Sqrt(2)}).Within(0.000000001))
         Assert.That(Numbers(form.ListView12.Items(1), 2, 6), [Is].EqualTo({55, 385, 0, 0, 0, 0}))
+        Assert.That(Numbers(form.ListView12.Items(3), 2, 6), [Is].EqualTo({5, 445, 1, 0, 1 / Math.Sqrt(2), 0}).Within(0.000000001))
 
         Ui.Click(form.Button37)
         Assert.That(form.ListView11.Items.Count, [Is].EqualTo(3))
         Assert.That(form.TextBox7.Text, [Is].EqualTo("4"))
         Assert.That(Numbers(form.ListView12.Items(0), 2, 2), [Is].EqualTo({(94.75 + 2 * 104.75) / 3, (345 + 2 * 365) / 3}).Within(0.000000001))
+        Assert.That(Numbers(form.ListView12.Items(3), 2, 1), [Is].EqualTo({16 / 3}).Within(0.000000001))
         Assert.That(form.Chart4.Series(0).Points.Count, [Is].EqualTo(3), "each run once")
         ErrorBarsAreThePhasesStandardErrors()
         Ui.Click(form.Button11)
@@ -147,11 +154,14 @@ Public Class AnalysisTests
 
         Ui.Click(form.Button5)
         Assert.That({form.TextBox60, form.TextBox69, form.TextBox14, form.TextBox63}.Select(Function(t) t.Text),
-                    [Is].EqualTo({form.ListView12.Items(0).SubItems(2).Text, form.ListView12.Items(0).SubItems(4).Text, form.ListView12.Items(0).SubItems(3).Text, "0"}))
+                    [Is].EqualTo({form.ListView12.Items(0).SubItems(2).Text, form.ListView12.Items(0).SubItems(4).Text, form.ListView12.Items(0).SubItems(3).Text, "5.5"}))
 
         Ui.Click(form.Button16)
         Assert.That(form.ListView10.Items.Count + form.ListView11.Items.Count, [Is].EqualTo(0))
         Assert.That(form.ListView12.Items.Cast(Of ListViewItem).SelectMany(Function(i) Cells(i, 2, 99)).Distinct(), [Is].EqualTo({"0"}))
+        Ui.Click(form.Button11)
+        Assert.That(Cells(form.ListView10.Items(0), 0, 2), [Is].EqualTo({"1", "104.75"}))
+        Assert.That(form.TextBox7.Text, [Is].EqualTo("2"))
     End Sub
 
     ''' <summary>Run 2's denaturation point: its bar is the phase's standard error, temperature (column 6) or flux (7).</summary>
