@@ -198,8 +198,8 @@ Partial Public Class Form1
             ListView12.Items(3).SubItems((2)).Text = f
             ListView12.Items(3).SubItems((3)).Text = g
 
-            ' Row i uses reading column i + 1. With three phases the fourth column is missing, the
-            ' throw is caught, and rows 0 to 2 keep their results.
+            ' Row i uses reading column i + 1. A three-phase run holds 0 in the fourth column, so
+            ' row 3's mean is 0.
             For i = 0 To 3
                 stdxy = 0
                 stdxz = 0
