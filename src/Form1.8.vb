@@ -242,9 +242,9 @@ Partial Public Class Form1
         For row = 1 To ListView12.Items.Count
             ListView12.Items(row - 1).SubItems(0).Text = ListView12.Items(row - 1).SubItems(0).Text
             ListView12.Items(row - 1).SubItems(1).Text = ListView12.Items(row - 1).SubItems(1).Text
-            ' Zeroing the mean in row 3 makes the plot handlers use three phases until it is set
-            ' again.
-            For column1 = 2 To ListView12.Columns.Count - 1
+            ' Every value cell the row holds is zeroed. Zeroing the mean in row 3 makes the plot
+            ' handlers use three phases until it is set again.
+            For column1 = 2 To ListView12.Items(row - 1).SubItems.Count - 1
                 ListView12.Items(row - 1).SubItems(column1).Text = 0
             Next
         Next
@@ -255,7 +255,8 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Button23_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button23.Click
         Dim n1, n2 As Integer
-        If ListView12.Items(3).SubItems(2).Text = 0 Then
+        ' Before any run the summary row holds no mean, which counts as three phases.
+        If ListView12.Items(3).SubItems.Count < 3 OrElse ListView12.Items(3).SubItems(2).Text = 0 Then
             n1 = 2
             n2 = 6
         Else

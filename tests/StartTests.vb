@@ -26,4 +26,20 @@ Public Class StartTests
             Ui.CloseForm(form)
         End Try
     End Sub
+
+    ''' <summary>Jobs 22 to 24 on the new window, before any analysis: nothing to add, nothing to clear.</summary>
+    <Test>
+    Public Sub RunButtonsBeforeAnyAnalysisKeepTheWindowOpen()
+        Dim form = Ui.StartForm()
+        Try
+            Ui.Click(form.Button37)
+            Assert.That(Ui.Shown.Last(), [Is].EqualTo("there is no additional data"))
+            Ui.Click(form.Button23)
+            Ui.Click(form.Button16)
+            Assert.That(form.ListView10.Items.Count + form.ListView11.Items.Count, [Is].EqualTo(0))
+            Assert.That(form.Visible, [Is].True)
+        Finally
+            Ui.CloseForm(form)
+        End Try
+    End Sub
 End Class
