@@ -1,7 +1,6 @@
 Imports System.Math
 Imports System.Drawing.Drawing2D
 Imports System.Windows.Forms.DataVisualization.Charting
-Imports mvc = MySql.Data.MySqlClient
 
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
@@ -139,22 +138,16 @@ Partial Public Class Form1
 
             ' Clearing first keeps ports from an earlier scan from staying in the list.
             CmbScanPort.Items.Clear()
-            Dim total As Integer
             Dim s As Array = IO.Ports.SerialPort.GetPortNames
-            Dim uh As Integer
 
             CmbScanPort.Items.AddRange(s)
-            total = CmbScanPort.Items.Count
-            ' This is always 0, so the first port found is selected.
-            uh = total - total
             Try
                 ' With no ports the list is empty, so index 0 is out of range and throws. That
                 ' exception is what brings up the warning below.
-                CmbScanPort.SelectedIndex = uh
+                CmbScanPort.SelectedIndex = 0
 
             Catch ex As Exception
-                Dim msg As DialogResult
-                msg = MessageBox.Show("Com Port not detected", "Warning!!!", MessageBoxButtons.OK)
+                MessageBox.Show("Com Port not detected", "Warning!!!", MessageBoxButtons.OK)
                 CmbScanPort.Text = ""
                 CmbScanPort.Items.Clear()
             End Try

@@ -143,8 +143,6 @@ Partial Public Class Form1
         Catch ex As Exception
 
         End Try
-        Dim TempSum As Double = 0
-        Dim TempMagSum As Double = 0
 
         Try
             ' The run tables keep the earlier runs, so this Add makes the row of run TextBox7 and

@@ -13,16 +13,12 @@ Partial Public Class Form1
 
     Private Sub Button37_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button37.Click
 
-        Dim nn As Double
-        Dim ss As Double
         ' The number of runs is capped by the value in column 10 of the fourth-from-last row of
         ' ListView3, and a row without that column has no statistics to add. VB converts that text
         ' for the comparison, so non-numeric text there throws before any run is added.
         If ListView3.Items(ListView3.Items.Count - 4).SubItems.Count <= 10 OrElse ListView10.Items.Count = ListView3.Items(ListView3.Items.Count - 4).SubItems(10).Text Then
             MsgBox("there is no additional data")
         Else
-            nn = 0.0
-            ss = 0.0
 
             'chart4 setting
             Try

@@ -78,8 +78,6 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Button39_Click(sender As System.Object, e As System.EventArgs) Handles Button39.Click
-        Dim Counter As Integer = 0
-        Counter = ListView5.Items.Count - 1
 
         ' Row positions are fixed: 0 port, 1 baud, 2 always "OFF", 3 and 5 the Chart1 upper and
         ' lower limits, 4 and 6 the Chart2 upper and lower limits. ListView5 must hold at least
