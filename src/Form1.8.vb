@@ -41,7 +41,7 @@ Partial Public Class Form1
                         ' Three Y values per point: the reading, reading plus and reading minus
                         ' column 6 of ListView12, the temperature standard error of the phase's
                         ' summary row; the flux chart below takes column 7.
-                        Chart4.Series(column).Points.AddXY(ListView10.Items((x) - 1).SubItems(0).Text.ToString, CDbl(ListView10.Items(x - 1).SubItems((column) + 1).Text.ToString), CDbl(ListView10.Items(x - 1).SubItems((column) + 1).Text.ToString) + CDbl(ListView12.Items(column).SubItems((6)).Text.ToString), CDbl(ListView10.Items(x - 1).SubItems((column) + 1).Text.ToString) - CDbl(ListView12.Items(column).SubItems((6)).Text.ToString))
+                        Chart4.Series(column).Points.AddXY(ListView10.Items(x - 1).SubItems(0).Text.ToString, CDbl(ListView10.Items(x - 1).SubItems(column + 1).Text.ToString), CDbl(ListView10.Items(x - 1).SubItems(column + 1).Text.ToString) + CDbl(ListView12.Items(column).SubItems(6).Text.ToString), CDbl(ListView10.Items(x - 1).SubItems(column + 1).Text.ToString) - CDbl(ListView12.Items(column).SubItems(6).Text.ToString))
                         Chart4.ChartAreas("ChartArea1").AxisY.Title = "Temperature" & "(" & Chr(176) & "C)"
                         ' The axis limits come from the text boxes by implicit conversion; NaN on
                         ' the X axis leaves it to automatic scaling.
@@ -78,7 +78,7 @@ Partial Public Class Form1
             For column = 0 To n1
                     For x = 1 To ListView11.Items.Count
                         Chart3.Series(column).SmartLabelStyle.MinMovingDistance = 25
-                        Chart3.Series(column).Points.AddXY(ListView11.Items((x) - 1).SubItems(0).Text.ToString, CDbl(ListView11.Items(x - 1).SubItems((column) + 1).Text.ToString), CDbl(ListView11.Items(x - 1).SubItems((column) + 1).Text.ToString) + CDbl(ListView12.Items(column).SubItems((7)).Text.ToString), CDbl(ListView11.Items(x - 1).SubItems((column) + 1).Text.ToString) - CDbl(ListView12.Items(column).SubItems((7)).Text.ToString))
+                        Chart3.Series(column).Points.AddXY(ListView11.Items(x - 1).SubItems(0).Text.ToString, CDbl(ListView11.Items(x - 1).SubItems(column + 1).Text.ToString), CDbl(ListView11.Items(x - 1).SubItems(column + 1).Text.ToString) + CDbl(ListView12.Items(column).SubItems(7).Text.ToString), CDbl(ListView11.Items(x - 1).SubItems(column + 1).Text.ToString) - CDbl(ListView12.Items(column).SubItems(7).Text.ToString))
 
                         Chart3.ChartAreas("ChartArea1").AxisY.Maximum = TextBox54.Text
                         Chart3.ChartAreas("ChartArea1").AxisX.Minimum = Double.NaN
@@ -113,8 +113,8 @@ Partial Public Class Form1
     ''' deviations and standard errors in ListView12.
     ''' </summary>
     Private Sub Button11_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
-        Dim stdsxyz As Double = 0
-        Dim stdsyxz As Double = 0
+        Dim extensionTemp As Double = 0
+        Dim extensionFlux As Double = 0
 
         Dim x As Integer
         Try
@@ -144,14 +144,14 @@ Partial Public Class Form1
         Dim stdxz As Double = 0
         Dim stdxy As Double = 0
 
-        Dim a As Double = 0
-        Dim b As Double = 0
+        Dim denaturationTemp As Double = 0
+        Dim denaturationFlux As Double = 0
 
-        Dim c As Double = 0
-        Dim d As Double = 0
+        Dim annealingTemp As Double = 0
+        Dim annealingFlux As Double = 0
 
-        Dim f As Double = 0
-        Dim g As Double = 0
+        Dim finishingTemp As Double = 0
+        Dim finishingFlux As Double = 0
 
         Try
             ' Appends a "0" per column to every summary row so subitems 2 to 7 exist before they
@@ -162,41 +162,41 @@ Partial Public Class Form1
                 Next
             Next
 
-            a = ListView10.Items(0).SubItems(1).Text
-            b = ListView11.Items(0).SubItems(1).Text
-            c = ListView10.Items(0).SubItems(2).Text
-            d = ListView11.Items(0).SubItems(2).Text
-            stdsxyz = ListView10.Items(0).SubItems(3).Text
-            stdsyxz = ListView11.Items(0).SubItems(3).Text
-            f = ListView10.Items(0).SubItems(4).Text
-            g = ListView11.Items(0).SubItems(4).Text
+            denaturationTemp = ListView10.Items(0).SubItems(1).Text
+            denaturationFlux = ListView11.Items(0).SubItems(1).Text
+            annealingTemp = ListView10.Items(0).SubItems(2).Text
+            annealingFlux = ListView11.Items(0).SubItems(2).Text
+            extensionTemp = ListView10.Items(0).SubItems(3).Text
+            extensionFlux = ListView11.Items(0).SubItems(3).Text
+            finishingTemp = ListView10.Items(0).SubItems(4).Text
+            finishingFlux = ListView11.Items(0).SubItems(4).Text
 
-            For coloum = 0 To ListView10.Items.Count - 1
+            For run = 0 To ListView10.Items.Count - 1
 
                 ' String + Double adds numerically. Each pass folds the next reading into the mean
-                ' of the coloum readings before it: readings 10, 20 and 30 give 10, 15, then 20.
-                a = (ListView10.Items(coloum).SubItems((1)).Text + a * coloum) / (coloum + 1)
-                b = (ListView11.Items(coloum).SubItems((1)).Text + b * coloum) / (coloum + 1)
-                c = (ListView10.Items(coloum).SubItems((2)).Text + c * coloum) / (coloum + 1)
-                d = (ListView11.Items(coloum).SubItems((2)).Text + d * coloum) / (coloum + 1)
-                stdsxyz = (ListView10.Items(coloum).SubItems((3)).Text + stdsxyz * coloum) / (coloum + 1)
-                stdsyxz = (ListView11.Items(coloum).SubItems((3)).Text + stdsyxz * coloum) / (coloum + 1)
-                f = (ListView10.Items(coloum).SubItems((4)).Text + f * coloum) / (coloum + 1)
-                g = (ListView11.Items(coloum).SubItems((4)).Text + g * coloum) / (coloum + 1)
+                ' of the readings of the runs before it: readings 10, 20 and 30 give 10, 15, then 20.
+                denaturationTemp = (ListView10.Items(run).SubItems(1).Text + denaturationTemp * run) / (run + 1)
+                denaturationFlux = (ListView11.Items(run).SubItems(1).Text + denaturationFlux * run) / (run + 1)
+                annealingTemp = (ListView10.Items(run).SubItems(2).Text + annealingTemp * run) / (run + 1)
+                annealingFlux = (ListView11.Items(run).SubItems(2).Text + annealingFlux * run) / (run + 1)
+                extensionTemp = (ListView10.Items(run).SubItems(3).Text + extensionTemp * run) / (run + 1)
+                extensionFlux = (ListView11.Items(run).SubItems(3).Text + extensionFlux * run) / (run + 1)
+                finishingTemp = (ListView10.Items(run).SubItems(4).Text + finishingTemp * run) / (run + 1)
+                finishingFlux = (ListView11.Items(run).SubItems(4).Text + finishingFlux * run) / (run + 1)
 
 
 
             Next
 
             ' One mean per phase, rows 0 to 3.
-            ListView12.Items(0).SubItems((2)).Text = a
-            ListView12.Items(0).SubItems((3)).Text = b
-            ListView12.Items(1).SubItems((2)).Text = c
-            ListView12.Items(1).SubItems((3)).Text = d
-            ListView12.Items(2).SubItems((2)).Text = stdsxyz
-            ListView12.Items(2).SubItems((3)).Text = stdsyxz
-            ListView12.Items(3).SubItems((2)).Text = f
-            ListView12.Items(3).SubItems((3)).Text = g
+            ListView12.Items(0).SubItems(2).Text = denaturationTemp
+            ListView12.Items(0).SubItems(3).Text = denaturationFlux
+            ListView12.Items(1).SubItems(2).Text = annealingTemp
+            ListView12.Items(1).SubItems(3).Text = annealingFlux
+            ListView12.Items(2).SubItems(2).Text = extensionTemp
+            ListView12.Items(2).SubItems(3).Text = extensionFlux
+            ListView12.Items(3).SubItems(2).Text = finishingTemp
+            ListView12.Items(3).SubItems(3).Text = finishingFlux
 
             ' Row i uses reading column i + 1. A three-phase run holds 0 in the fourth column, so
             ' row 3's mean is 0.
@@ -211,8 +211,8 @@ Partial Public Class Form1
                     stdxz = Math.Sqrt(((Math.Pow((ListView11.Items(x).SubItems(i + 1).Text - ListView12.Items(i).SubItems(3).Text), 2)) / ListView10.Items.Count) + (Math.Pow((stdxz), 2)))
                 Next
 
-                ListView12.Items(i).SubItems((4)).Text = stdxy
-                ListView12.Items(i).SubItems((5)).Text = stdxz
+                ListView12.Items(i).SubItems(4).Text = stdxy
+                ListView12.Items(i).SubItems(5).Text = stdxz
 
             Next
         Catch ex As Exception
@@ -224,8 +224,8 @@ Partial Public Class Form1
         Try
             ' Standard error is deviation over sqrt(n): deviation 5 over 4 readings gives 2.5.
             For y = 1 To 5
-                ListView12.Items(y - 1).SubItems((6)).Text = (ListView12.Items(y - 1).SubItems((4)).Text) / (Math.Sqrt(ListView10.Items.Count))
-                ListView12.Items(y - 1).SubItems((7)).Text = (ListView12.Items(y - 1).SubItems((5)).Text) / (Math.Sqrt(ListView11.Items.Count))
+                ListView12.Items(y - 1).SubItems(6).Text = (ListView12.Items(y - 1).SubItems(4).Text) / (Math.Sqrt(ListView10.Items.Count))
+                ListView12.Items(y - 1).SubItems(7).Text = (ListView12.Items(y - 1).SubItems(5).Text) / (Math.Sqrt(ListView11.Items.Count))
             Next
 
         Catch ex As Exception
