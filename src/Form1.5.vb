@@ -170,8 +170,8 @@ Partial Public Class Form1
 
         End Try
 
-        Dim TempValue As Double = 0
-        Dim TempValue2 As Double = 0
+        Dim tempDeviation As Double = 0
+        Dim fluxDeviation As Double = 0
 
         Try
 
@@ -181,61 +181,61 @@ Partial Public Class Form1
                 Next
             Next
 
-            Dim TempSum1, Templess1, Temppg1 As Double
-            Dim TempSum2, Templess2, Temppg2 As Double
+            Dim denaturationTemp, annealingTemp, extensionTemp As Double
+            Dim denaturationFlux, annealingFlux, extensionFlux As Double
 
             ' Each pass folds run i into the mean of the runs before it, weighted by their count, so
             ' the seed from row 0 drops out on the first pass. Runs 20, 30, 40 give 30.
-            TempSum1 = ListView10.Items(0).SubItems(1).Text
-            TempSum2 = ListView11.Items(0).SubItems(1).Text
+            denaturationTemp = ListView10.Items(0).SubItems(1).Text
+            denaturationFlux = ListView11.Items(0).SubItems(1).Text
 
-            Templess1 = ListView10.Items(0).SubItems(2).Text
-            Templess2 = ListView11.Items(0).SubItems(2).Text
+            annealingTemp = ListView10.Items(0).SubItems(2).Text
+            annealingFlux = ListView11.Items(0).SubItems(2).Text
 
-            Temppg1 = ListView10.Items(0).SubItems(3).Text
-            Temppg2 = ListView11.Items(0).SubItems(3).Text
+            extensionTemp = ListView10.Items(0).SubItems(3).Text
+            extensionFlux = ListView11.Items(0).SubItems(3).Text
 
-            Dim TempFin1 As Double = ListView10.Items(0).SubItems(4).Text
-            Dim TempFin2 As Double = ListView11.Items(0).SubItems(4).Text
+            Dim finishingTemp As Double = ListView10.Items(0).SubItems(4).Text
+            Dim finishingFlux As Double = ListView11.Items(0).SubItems(4).Text
 
             For i As Integer = 0 To ListView10.Items.Count - 1
-                TempSum1 = ((ListView10.Items(i).SubItems(1).Text) + TempSum1 * i) / (i + 1)
-                TempSum2 = ((ListView11.Items(i).SubItems(1).Text) + TempSum2 * i) / (i + 1)
+                denaturationTemp = ((ListView10.Items(i).SubItems(1).Text) + denaturationTemp * i) / (i + 1)
+                denaturationFlux = ((ListView11.Items(i).SubItems(1).Text) + denaturationFlux * i) / (i + 1)
 
-                Templess1 = ((ListView10.Items(i).SubItems(2).Text) + Templess1 * i) / (i + 1)
-                Templess2 = ((ListView11.Items(i).SubItems(2).Text) + Templess2 * i) / (i + 1)
+                annealingTemp = ((ListView10.Items(i).SubItems(2).Text) + annealingTemp * i) / (i + 1)
+                annealingFlux = ((ListView11.Items(i).SubItems(2).Text) + annealingFlux * i) / (i + 1)
 
-                Temppg1 = ((ListView10.Items(i).SubItems(3).Text) + Temppg1 * i) / (i + 1)
-                Temppg2 = ((ListView11.Items(i).SubItems(3).Text) + Temppg2 * i) / (i + 1)
+                extensionTemp = ((ListView10.Items(i).SubItems(3).Text) + extensionTemp * i) / (i + 1)
+                extensionFlux = ((ListView11.Items(i).SubItems(3).Text) + extensionFlux * i) / (i + 1)
 
-                TempFin1 = ((ListView10.Items(i).SubItems(4).Text) + TempFin1 * i) / (i + 1)
-                TempFin2 = ((ListView11.Items(i).SubItems(4).Text) + TempFin2 * i) / (i + 1)
+                finishingTemp = ((ListView10.Items(i).SubItems(4).Text) + finishingTemp * i) / (i + 1)
+                finishingFlux = ((ListView11.Items(i).SubItems(4).Text) + finishingFlux * i) / (i + 1)
             Next
-            ListView12.Items(0).SubItems(2).Text = TempSum1
-            ListView12.Items(0).SubItems(3).Text = TempSum2
+            ListView12.Items(0).SubItems(2).Text = denaturationTemp
+            ListView12.Items(0).SubItems(3).Text = denaturationFlux
 
-            ListView12.Items(1).SubItems(2).Text = Templess1
-            ListView12.Items(1).SubItems(3).Text = Templess2
+            ListView12.Items(1).SubItems(2).Text = annealingTemp
+            ListView12.Items(1).SubItems(3).Text = annealingFlux
 
-            ListView12.Items(2).SubItems(2).Text = Temppg1
-            ListView12.Items(2).SubItems(3).Text = Temppg2
+            ListView12.Items(2).SubItems(2).Text = extensionTemp
+            ListView12.Items(2).SubItems(3).Text = extensionFlux
 
-            ListView12.Items(3).SubItems(2).Text = TempFin1
-            ListView12.Items(3).SubItems(3).Text = TempFin2
+            ListView12.Items(3).SubItems(2).Text = finishingTemp
+            ListView12.Items(3).SubItems(3).Text = finishingFlux
 
             For i As Integer = 0 To 3
-                TempValue = 0
-                TempValue2 = 0
+                tempDeviation = 0
+                fluxDeviation = 0
                 For j As Integer = 0 To ListView10.Items.Count - 1
 
                     ' Uses the same root-of-summed-squares form as the per-phase spread, with the
                     ' run count as the divisor.
-                    TempValue = System.Math.Sqrt(System.Math.Pow((ListView10.Items(j).SubItems(i + 1).Text) - (ListView12.Items(i).SubItems(2).Text), 2) / ListView10.Items.Count + System.Math.Pow(TempValue, 2))
-                    TempValue2 = System.Math.Sqrt(System.Math.Pow((ListView11.Items(j).SubItems(i + 1).Text) - (ListView12.Items(i).SubItems(3).Text), 2) / ListView10.Items.Count + System.Math.Pow(TempValue2, 2))
+                    tempDeviation = System.Math.Sqrt(System.Math.Pow((ListView10.Items(j).SubItems(i + 1).Text) - (ListView12.Items(i).SubItems(2).Text), 2) / ListView10.Items.Count + System.Math.Pow(tempDeviation, 2))
+                    fluxDeviation = System.Math.Sqrt(System.Math.Pow((ListView11.Items(j).SubItems(i + 1).Text) - (ListView12.Items(i).SubItems(3).Text), 2) / ListView10.Items.Count + System.Math.Pow(fluxDeviation, 2))
 
                 Next
-                ListView12.Items(i).SubItems(4).Text = TempValue
-                ListView12.Items(i).SubItems(5).Text = TempValue2
+                ListView12.Items(i).SubItems(4).Text = tempDeviation
+                ListView12.Items(i).SubItems(5).Text = fluxDeviation
             Next
 
         Catch ex As Exception
