@@ -46,11 +46,11 @@ Partial Public Class Form1
             Catch Ex As Exception
             End Try
 
-            Dim S_Dev As Double
-            Dim S_overN As Double
+            Dim tempDeviation As Double
+            Dim fluxDeviation As Double
 
-            S_Dev = 0
-            S_overN = 0
+            tempDeviation = 0
+            fluxDeviation = 0
 
             'stdev equation setting as well as [calculate mean, standard deviation, standard error mean]
             Try
@@ -104,16 +104,16 @@ Partial Public Class Form1
                 For i = 0 To 3
                     ' The accumulators are reset for each channel so that one channel's deviation
                     ' does not feed into the next.
-                    S_Dev = 0
-                    S_overN = 0
+                    tempDeviation = 0
+                    fluxDeviation = 0
                     For j = 0 To (ListView10.Items.Count - 1)
 
                         'stdev equation
-                        S_Dev = Math.Sqrt(((Math.Pow((ListView10.Items(j).SubItems(i + 1).Text - ListView12.Items(i).SubItems(2).Text), 2)) / (ListView10.Items.Count)) + (Math.Pow(S_Dev, 2)))
-                        S_overN = Math.Sqrt(((Math.Pow((ListView11.Items(j).SubItems(i + 1).Text - ListView12.Items(i).SubItems(3).Text), 2)) / (ListView10.Items.Count)) + (Math.Pow(S_overN, 2)))
+                        tempDeviation = Math.Sqrt(((Math.Pow((ListView10.Items(j).SubItems(i + 1).Text - ListView12.Items(i).SubItems(2).Text), 2)) / (ListView10.Items.Count)) + (Math.Pow(tempDeviation, 2)))
+                        fluxDeviation = Math.Sqrt(((Math.Pow((ListView11.Items(j).SubItems(i + 1).Text - ListView12.Items(i).SubItems(3).Text), 2)) / (ListView10.Items.Count)) + (Math.Pow(fluxDeviation, 2)))
                     Next
-                    ListView12.Items(i).SubItems(4).Text = S_Dev
-                    ListView12.Items(i).SubItems(5).Text = S_overN
+                    ListView12.Items(i).SubItems(4).Text = tempDeviation
+                    ListView12.Items(i).SubItems(5).Text = fluxDeviation
                 Next
             Catch Ex As Exception
             End Try
