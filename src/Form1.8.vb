@@ -141,8 +141,8 @@ Partial Public Class Form1
 
 
 
-        Dim stdxz As Double = 0
-        Dim stdxy As Double = 0
+        Dim fluxDeviation As Double = 0
+        Dim tempDeviation As Double = 0
 
         Dim denaturationTemp As Double = 0
         Dim denaturationFlux As Double = 0
@@ -201,18 +201,18 @@ Partial Public Class Form1
             ' Row i uses reading column i + 1. A three-phase run holds 0 in the fourth column, so
             ' row 3's mean is 0.
             For i = 0 To 3
-                stdxy = 0
-                stdxz = 0
+                tempDeviation = 0
+                fluxDeviation = 0
                 For x = 0 To ListView10.Items.Count - 1
                     ' Starting from zero, keeping the root of the running sum gives sqrt(Σ(v −
                     ' mean)² / n) after the last row; 10 and 20 around 15 give sqrt((25 + 25) / 2)
                     ' = 5.
-                    stdxy = Math.Sqrt(((Math.Pow(ListView10.Items(x).SubItems(i + 1).Text - ListView12.Items(i).SubItems(2).Text, 2)) / ListView10.Items.Count) + (Math.Pow((stdxy), 2)))
-                    stdxz = Math.Sqrt(((Math.Pow((ListView11.Items(x).SubItems(i + 1).Text - ListView12.Items(i).SubItems(3).Text), 2)) / ListView10.Items.Count) + (Math.Pow((stdxz), 2)))
+                    tempDeviation = Math.Sqrt(((Math.Pow(ListView10.Items(x).SubItems(i + 1).Text - ListView12.Items(i).SubItems(2).Text, 2)) / ListView10.Items.Count) + (Math.Pow((tempDeviation), 2)))
+                    fluxDeviation = Math.Sqrt(((Math.Pow((ListView11.Items(x).SubItems(i + 1).Text - ListView12.Items(i).SubItems(3).Text), 2)) / ListView10.Items.Count) + (Math.Pow((fluxDeviation), 2)))
                 Next
 
-                ListView12.Items(i).SubItems(4).Text = stdxy
-                ListView12.Items(i).SubItems(5).Text = stdxz
+                ListView12.Items(i).SubItems(4).Text = tempDeviation
+                ListView12.Items(i).SubItems(5).Text = fluxDeviation
 
             Next
         Catch ex As Exception
