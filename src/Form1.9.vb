@@ -7,8 +7,8 @@ Partial Public Class Form1
 
 
     ''' <summary>
-    ''' Rebuilds both charts from ListView1: column 1 is the X label, column 2 (weight) goes to
-    ''' Chart1 within TextBox36 and TextBox37, and column 3 (density) goes to Chart2 within
+    ''' Rebuilds both charts from ListView1: column 1 is the X label, column 2 (temperature) goes to
+    ''' Chart1 within TextBox36 and TextBox37, and column 3 (magnetization) goes to Chart2 within
     ''' TextBox43 and TextBox44. The limits are exclusive, so with limits 10 and 20 a reading of 20
     ''' is not plotted.
     ''' </summary>
