@@ -12,11 +12,12 @@ Public Module Device
         Return file & ".log"
     End Function
 
+    ''' <summary>Stops the stand-in that Start started, if one runs.</summary>
     Public Sub [Stop]()
-        Process.Start("bash", "-c ""kill $(cat " & Folder & "/bin/socat.pid)""").WaitForExit()
-        While IO.File.Exists("/dev/ttyUSB0")
-            Threading.Thread.Sleep(50)
-        End While
+        Dim pid = Folder & "/bin/socat.pid"
+        If Not IO.File.Exists(pid) Then Return
+        Process.Start("bash", "-c ""kill $(cat " & pid & "); rm " & pid & """").WaitForExit()
+        WaitFor(Function() Not IO.File.Exists("/dev/ttyUSB0"), 10)
     End Sub
 
     ''' <summary>Scans and selects the stand-in's port, then writes the configuration at 9600 baud.</summary>

@@ -4,7 +4,7 @@ Public Class DeviceTests
 
     <TearDown>
     Public Sub StopDevice()
-        If IO.File.Exists("/dev/ttyUSB0") Then Device.Stop()
+        Device.Stop()
     End Sub
 
     Private Function Rows(list As ListView) As String()
